@@ -40,7 +40,7 @@ Module api_theMovieDb
         If queryType.ToLower = "airing_today" Then
             ' Airing today keeps every fetched page; the other query types are capped at 20 shows.
             advancedSearch_limitResult = False
-            mainURLquery = "https://api.themoviedb.org/3/tv/airing_today" &
+            mainURLquery = My.Settings.movieDbUrl & "/tv/airing_today" &
                            "?api_key=" & api_theMovieDb_key &
                            "&language=en-US&page="
 
@@ -48,7 +48,7 @@ Module api_theMovieDb
 
         If queryType.ToLower = "discover_recent" Then
             advancedSearch_limitResult = True
-            mainURLquery = "https://api.themoviedb.org/3/discover/tv" &
+            mainURLquery = My.Settings.movieDbUrl & "/discover/tv" &
                            "?api_key=" & api_theMovieDb_key &
                            "&language=en-US" &
                            "&sort_by=popularity.desc" &
@@ -94,7 +94,7 @@ Module api_theMovieDb
             End If
 
             ' The page number is appended by the worker, so this URL must end with "&page=".
-            mainURLquery = "https://api.themoviedb.org/3/discover/tv" &
+            mainURLquery = My.Settings.movieDbUrl & "/discover/tv" &
                            "?api_key=" & api_theMovieDb_key &
                            "&language=en-US" &
                            "&sort_by=popularity.desc" &
@@ -124,7 +124,7 @@ Module api_theMovieDb
         ' both an id and a name.
         Dim ListOfGenres As New List(Of Genres)
 
-        Dim query As String = "https://api.themoviedb.org/3/genre/tv/list" &
+        Dim query As String = My.Settings.movieDbUrl & "/genre/tv/list" &
                               "?api_key=" & api_theMovieDb_key &
                               "&language=en-US"
         Dim client As WebClient = New WebClient()
@@ -263,9 +263,8 @@ Module api_theMovieDb
         Dim count As Integer = 0
 
         'make panel
+        discoverSeriesPanels.Clear()
         If temp_discoverSeries.Count > 0 Then
-
-            discoverSeriesPanels.Clear()
 
             For Each serie As Serie In temp_discoverSeries
 
@@ -307,7 +306,7 @@ Module api_theMovieDb
                     pb_banner.Name = "discoverTv_pb_seriesBanner"
 
                     Try
-                        pb_banner.ImageLocation = "https://image.tmdb.org/t/p/w154/" & serie.banner
+                        pb_banner.ImageLocation = My.Settings.movieDbImagesUrl & serie.banner
                         Thread.Sleep(100)
                     Catch errorImage As Exception
 
@@ -464,7 +463,7 @@ Module api_theMovieDb
     Public Function discover_getTrailers(ByVal serieId As String) As List(Of Trailers)
 
         Dim tm_listOfTrailers As New List(Of Trailers)
-        Dim query As String = "https://api.themoviedb.org/3/tv/" & serieId & "/videos" &
+        Dim query As String = My.Settings.movieDbUrl & "/tv/" & serieId & "/videos" &
                               "?api_key=" & api_theMovieDb_key &
                               "&language=en-US"
         Dim client As WebClient = New WebClient()

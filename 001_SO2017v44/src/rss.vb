@@ -333,7 +333,7 @@ Module rss
                 My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\data\tempSONewsRSS.xml")
             End If
             Dim client As New WebClient
-            client.DownloadFile("http://news.example/1/feed", Application.StartupPath & "\data\tempSONewsRSS.xml")
+            client.DownloadFile(My.Settings.soNewsFeedUrl, Application.StartupPath & "\data\tempSONewsRSS.xml")
             Dim xmlfile As New XmlDocument
             xmlfile.Load(Application.StartupPath & "\data\tempSONewsRSS.xml")
 

@@ -69,7 +69,7 @@ Module visuals
         fileConfig = Application.StartupPath & "\data\SO2017.cfg"
         langPath = Application.StartupPath & "\data\lang\" & readLineTextFile(Application.StartupPath & "\data\SO2017.cfg", 1) & ".txt"
         themePath = Application.StartupPath & "\data\themes\" & theme & "\theme.cfg"
-        themeImages = Application.StartupPath & "\data\themes\" & theme & "\"
+        themeImages = IO.Path.Combine(Application.StartupPath, "data", "themes", theme) & IO.Path.DirectorySeparatorChar
 
         lockSObounds = readLineTextFile(fileConfig, 2)
 
@@ -169,9 +169,9 @@ Module visuals
             Next
             .flp_main_topMenu.BackColor = theme_topMenu_backColor
             ' The wait panel keeps system default colours whatever the theme is.
-            .panel_wait.BackColor = DefaultBackColor
-            .lbl_wait.BackColor = DefaultBackColor
-            .lbl_wait.ForeColor = DefaultForeColor
+            .panel_wait.BackColor = Control.DefaultBackColor
+            .lbl_wait.BackColor = Control.DefaultBackColor
+            .lbl_wait.ForeColor = Control.DefaultForeColor
             If readLineTextFile(themePath, 30) Then
                 images = New Bitmap(themeImages & "6.png")
                 .bt_allSeries.Image = New Bitmap(CType(images, Image), 15, 15)
@@ -286,10 +286,10 @@ Module visuals
         ' becomes "a\b.jpg" under the series folder. A missing file falls back to the theme's
         ' Error.jpg.
         If System.IO.File.Exists(Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner)) Then
-            pnlSeasons.BackgroundImage = Image.FromFile(Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner))
+            pnlSeasons.BackgroundImage = Image.FromStream(New IO.FileStream(Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner), IO.FileMode.Open, IO.FileAccess.Read))
             pnlSeasons.BackgroundImageLayout = ImageLayout.Stretch
         Else
-            pnlSeasons.BackgroundImage = Image.FromFile(Application.StartupPath & "\data\themes\Error.jpg")
+            pnlSeasons.BackgroundImage = Image.FromStream(New IO.FileStream(Application.StartupPath & "\data\themes\Error.jpg", IO.FileMode.Open, IO.FileAccess.Read))
             pnlSeasons.BackgroundImageLayout = ImageLayout.Stretch
         End If
 
@@ -434,7 +434,7 @@ Module visuals
             lb_next.Name = "lb_toSeeEp"
             lb_next.AutoSize = False
             lb_next.Location = New Point(180, 37)
-            lb_next.Size = New Size(270, 13)
+            lb_next.Size = New Size(270, 14)
             lb_next.ForeColor = theme_panelSerie_normalTextColor
             lb_next.BackColor = theme_panelSerie_backColor
             lb_next.TextAlign = ContentAlignment.MiddleCenter
@@ -477,7 +477,7 @@ Module visuals
             Dim lb_nextep As New Label 'label to next episode
             lb_nextep.AutoSize = False
             lb_nextep.Location = New Point(180, 54)
-            lb_nextep.Size = New Size(270, 13)
+            lb_nextep.Size = New Size(270, 14)
             lb_nextep.ForeColor = theme_panelSerie_normalTextColor
             lb_nextep.BackColor = theme_panelSerie_backColor
             lb_nextep.TextAlign = ContentAlignment.MiddleCenter
@@ -509,7 +509,7 @@ Module visuals
             Dim lb_airs As New Label 'label to airing day and time
             lb_airs.AutoSize = False
             lb_airs.Location = New Point(180, 20)
-            lb_airs.Size = New Size(270, 13)
+            lb_airs.Size = New Size(270, 14)
             lb_airs.ForeColor = theme_panelSerie_normalTextColor
             lb_airs.BackColor = theme_panelSerie_backColor
             lb_airs.TextAlign = ContentAlignment.MiddleCenter
@@ -538,7 +538,7 @@ Module visuals
             Dim lb_serieName As New Label 'label to serie name
             lb_serieName.AutoSize = False
             lb_serieName.Location = New Point(180, 3)
-            lb_serieName.Size = New Size(270, 13)
+            lb_serieName.Size = New Size(270, 14)
             lb_serieName.ForeColor = theme_panelSerie_normalTextColor
             lb_serieName.BackColor = theme_panelSerie_backColor
             lb_serieName.TextAlign = ContentAlignment.MiddleCenter
@@ -548,7 +548,6 @@ Module visuals
             lb_serieName.Text = serie.seriesName
             Dim fonteBold As New Font(lb_serieName.Font, FontStyle.Bold)
             lb_serieName.Font = fonteBold
-            fonteBold.Dispose()
             AddHandler lb_serieName.Click, AddressOf seriesPanel_Click
             seriesPanel.Controls.Add(lb_serieName)
 
@@ -557,7 +556,7 @@ Module visuals
             lb_upEp.name = "lb_upEp"
             lb_upEp.AutoSize = False
             lb_upEp.Location = New Point(3, 37)
-            lb_upEp.Size = New Size(175, 13)
+            lb_upEp.Size = New Size(175, 14)
             lb_upEp.Tag = serie.id
             lb_upEp.ForeColor = theme_panelSerie_bt_textColor
             lb_upEp.BackColor = theme_panelSerie_bt_backColor
@@ -574,7 +573,7 @@ Module visuals
             lb_allEp.Name = "lb_episodes"
             lb_allEp.AutoSize = False
             lb_allEp.Location = New Point(3, 54)
-            lb_allEp.Size = New Size(175, 13)
+            lb_allEp.Size = New Size(175, 14)
             lb_allEp.Tag = serie.id
             lb_allEp.ForeColor = theme_panelSerie_bt_textColor
             lb_allEp.BackColor = theme_panelSerie_bt_backColor
@@ -880,9 +879,9 @@ Module visuals
                 panel.BorderStyle = BorderStyle.Fixed3D
                 Dim serie As Serie = getSerie(selectedSerieId)
                 If System.IO.File.Exists(Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner)) Then
-                    frm_main.pb_seriesDetailsBanner.ImageLocation = Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner)
+                    frm_main.pb_seriesDetailsBanner.ImageLocation = IO.Path.Combine(Application.StartupPath, "data", "series", serie.id, serie.banner)
                 Else
-                    frm_main.pb_seriesDetailsBanner.ImageLocation = Application.StartupPath & "\data\themes\Error.jpg"
+                    frm_main.pb_seriesDetailsBanner.ImageLocation = IO.Path.Combine(Application.StartupPath, "data", "themes", "Error.jpg")
                 End If
 
                 frm_main.rtb_serieDetails.Clear()
@@ -914,7 +913,7 @@ Module visuals
                             frm_main.lbl_actorRole.Text = serie.actors(0).role
                             If readLineTextFile(fileConfig, 47).tolower = "true".tolower Then
                                 Try
-                                    frm_main.pb_actor.ImageLocation = "http://thetvdb.com/banners/_cache/" & serie.actors(0).image
+                                    frm_main.pb_actor.ImageLocation = My.Settings.bannersUrl & "_cache/" & serie.actors(0).image
                                     Threading.Thread.Sleep(300)
                                 Catch ex As Exception
                                 End Try
@@ -1002,7 +1001,7 @@ Module visuals
                         If ep.airedSeason = selectedSeason And ep.airedEpisodeNumber = selectedEpisode Then
                             If ep.filename <> "" Then
                                 Try
-                                    frm_main.pb_episodeBanner.ImageLocation = "http://thetvdb.com/banners/" & ep.filename.ToString
+                                    frm_main.pb_episodeBanner.ImageLocation = My.Settings.bannersUrl & ep.filename.ToString
                                 Catch ex As Exception
                                     showError("0", "Couldn't load image: " & ep.filename.ToString)
                                 End Try

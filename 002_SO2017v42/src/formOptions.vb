@@ -14,10 +14,10 @@ Public Class formOptions
         cb_theme.Items.Clear()
         ' Length of the themes folder path, so the Substring below keeps only the folder name,
         ' e.g. "C:\App\data\themes\Dark" minus 19 characters gives "Dark". A startup path longer
-        ' than 255 characters overflows the Byte and throws.
+        ' than 255 characters overflows the Byte and throws. Mono puts a "/" before the folder name.
         Dim pathChars As Byte = (Application.StartupPath & "\data\themes\").ToString.Length
         For Each di As String In System.IO.Directory.GetDirectories(Application.StartupPath & "\data\themes\")
-            cb_theme.Items.Add(di.Substring(pathChars))
+            cb_theme.Items.Add(di.Substring(pathChars).TrimStart("/"c))
         Next di
         ' This raises SelectedIndexChanged. Because the handler compares against the same config
         ' line, loading writes nothing and shows no message. A saved name that is not a folder

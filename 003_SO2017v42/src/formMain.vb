@@ -6,7 +6,7 @@ Public Class formMain
     ''' </summary>
     Public Property updating As Boolean
     ''' <summary>
-    ''' Day of the last update check in yyyyMMdd form, as written by tmr_updateSeries_Tick.
+    ''' Hour of the last update check in yyyyMMddHH form, as written by tmr_updateSeries_Tick.
     ''' </summary>
     Public Property lastUpdate As String
     ''' <summary>
@@ -393,17 +393,17 @@ Public Class formMain
                         For i As Byte = 0 To selectedSerieBanners.Count - 1
                             ' Matching ignores case and treats every entry as a path relative to
                             ' the banners base url.
-                            If pb_seriesDetailsBanner.ImageLocation.ToString.ToLower = ("http://thetvdb.com/banners/" & selectedSerieBanners(i).ToLower).ToLower Then
+                            If pb_seriesDetailsBanner.ImageLocation.ToString.ToLower = (My.Settings.bannersUrl & selectedSerieBanners(i).ToLower).ToLower Then
                                 tmpNumber = i + 1
                             End If
                         Next
                         If tmpNumber = selectedSerieBanners.Count Then tmpNumber = 0
                         Try
-                            pb_seriesDetailsBanner.ImageLocation = "http://thetvdb.com/banners/" & selectedSerieBanners(tmpNumber)
+                            pb_seriesDetailsBanner.ImageLocation = My.Settings.bannersUrl & selectedSerieBanners(tmpNumber)
                         Catch
                         End Try
                     Else
-                        pb_seriesDetailsBanner.ImageLocation = "http://thetvdb.com/banners/" & selectedSerieBanners(0)
+                        pb_seriesDetailsBanner.ImageLocation = My.Settings.bannersUrl & selectedSerieBanners(0)
                     End If
                 End If
             Else
@@ -435,7 +435,7 @@ Public Class formMain
                     If tmnNumber = thisSerie.actors.Count Then tmnNumber = 0
                     If readLineTextFile(fileConfig, 47).ToLower = "true".ToLower Then
                         Try
-                            pb_actor.ImageLocation = "http://thetvdb.com/banners/" & thisSerie.actors(tmnNumber).image
+                            pb_actor.ImageLocation = My.Settings.bannersUrl & thisSerie.actors(tmnNumber).image
                         Catch
                         End Try
                     End If
@@ -456,17 +456,17 @@ Public Class formMain
                     If Not IsNothing(pb_seriesDetailsSeason.ImageLocation) Then
                         Dim tmpNumber As Byte = 0
                         For i As Byte = 0 To selectedSerieSeasons.Count - 1
-                            If pb_seriesDetailsSeason.ImageLocation.ToString.ToLower = ("http://thetvdb.com/banners/" & selectedSerieSeasons(i).ToLower).ToLower Then
+                            If pb_seriesDetailsSeason.ImageLocation.ToString.ToLower = (My.Settings.bannersUrl & selectedSerieSeasons(i).ToLower).ToLower Then
                                 tmpNumber = i + 1
                             End If
                         Next
                         If tmpNumber = selectedSerieSeasons.Count Then tmpNumber = 0
                         Try
-                            pb_seriesDetailsSeason.ImageLocation = "http://thetvdb.com/banners/" & selectedSerieSeasons(tmpNumber)
+                            pb_seriesDetailsSeason.ImageLocation = My.Settings.bannersUrl & selectedSerieSeasons(tmpNumber)
                         Catch
                         End Try
                     Else
-                        pb_seriesDetailsSeason.ImageLocation = "http://thetvdb.com/banners/" & selectedSerieSeasons(0)
+                        pb_seriesDetailsSeason.ImageLocation = My.Settings.bannersUrl & selectedSerieSeasons(0)
                     End If
                 End If
             Else
@@ -477,11 +477,30 @@ Public Class formMain
         End If
     End Sub
     ''' <summary>
+    ''' visuals.drawSerieDetails fills this read-only box for each series shown. Its banner and
+    ''' season picture names are fetched then, and its first actor and season picture shown.
+    ''' </summary>
+    Private Sub rtb_serieDetails_TextChanged(sender As Object, e As EventArgs) Handles rtb_serieDetails.TextChanged
+        selectedSerieBanners.Clear()
+        selectedSerieSeasons.Clear()
+        pb_actor.ImageLocation = Nothing
+        If selectedSerieId <> "" AndAlso readLineTextFile(fileConfig, 47).ToLower = "true" Then
+            Try
+                selectedSerieBanners = apiCommand.getSerieImages(selectedSerieId, "series")
+                selectedSerieSeasons = apiCommand.getSerieImages(selectedSerieId, "season")
+                If getSerie(selectedSerieId).actors.Count <> 0 Then pb_actor.ImageLocation = My.Settings.bannersUrl & getSerie(selectedSerieId).actors(0).image
+            Catch ex As Exception
+                showError("999", ex)
+            End Try
+        End If
+        pb_seriesDetailsSeason_Click()
+    End Sub
+    ''' <summary>
     ''' tab_seriesExpanded_SelectedIndexChanged also sets Checked. Opening the settings tab can
     ''' therefore fire this handler and rewrite the series XML whenever the value changes.
     ''' </summary>
     Private Sub cb_serieArchived_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_serieArchived.CheckedChanged
-        If selectedSerieId <> 0 Then
+        If selectedSerieId <> "" Then
             Dim thisSerie As New Serie
             thisSerie = getSerie(selectedSerieId)
 
@@ -496,7 +515,7 @@ Public Class formMain
     End Sub
     Private Sub ckb_followRss_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_followRss.CheckedChanged
         'serie config
-        If selectedSerieId <> 0 Then
+        If selectedSerieId <> "" Then
             Dim thisConfig As New serieConfig
             thisConfig = getSerieConfig(selectedSerieId)
 
@@ -512,7 +531,7 @@ Public Class formMain
     End Sub
     Private Sub ckb_showRssNotification_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_showRssNotification.CheckedChanged
         'serie config
-        If selectedSerieId <> 0 Then
+        If selectedSerieId <> "" Then
             Dim thisConfig As New serieConfig
             thisConfig = getSerieConfig(selectedSerieId)
 
@@ -525,7 +544,7 @@ Public Class formMain
     End Sub
     Private Sub ckb_attributesRss_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_attributesRss.CheckedChanged
         'serie config
-        If selectedSerieId <> 0 Then
+        If selectedSerieId <> "" Then
             Dim thisConfig As New serieConfig
             thisConfig = getSerieConfig(selectedSerieId)
 
@@ -544,7 +563,7 @@ Public Class formMain
     ''' </summary>
     Private Sub lbl_SaveSerieRSS_Click(sender As Object, e As EventArgs) Handles lbl_SaveSerieRSS.Click
         'serie config
-        If selectedSerieId <> 0 Then
+        If selectedSerieId <> "" Then
             Dim thisConfig As New serieConfig
             thisConfig = getSerieConfig(selectedSerieId)
 
@@ -720,12 +739,12 @@ Public Class formMain
         End If
     End Sub
     Private Sub tmr_updateSeries_Tick(sender As Object, e As EventArgs) Handles tmr_updateSeries.Tick
-        ' lastUpdate must hold a yyyyMMdd number. It is advanced before the hour checks below, so
-        ' those checks run only on the first tick after the date changes. The designer sets this
-        ' timer to tick every two minutes.
-        If replaceDate(Now) > CInt(lastUpdate) Then
+        ' lastUpdate must hold a yyyyMMddHH number. It is advanced before the hour checks below, so
+        ' those checks run only on the first tick of each hour. The designer sets this timer to
+        ' tick every two minutes.
+        If CLng(replaceDate(Now) & Format(Now, "HH")) > CLng(lastUpdate) Then
 
-            lastUpdate = replaceDate(Now)
+            lastUpdate = replaceDate(Now) & Format(Now, "HH")
             If readLineTextFile(fileConfig, 44).Split(";")(0).ToLower = "True".ToLower And updating <> True Then
                 ' "%H" gives the hour 0–23 with no leading zero, so the stored hour must be
                 ' written as "3", not "03".
@@ -737,8 +756,8 @@ Public Class formMain
                 End If
             End If
 
-            ' With "%H" the midnight hour reads "0". The list is redrawn only if the first tick of
-            ' a new day falls in that hour.
+            ' With "%H" the midnight hour reads "0", so the list is redrawn on the first tick of a
+            ' new day.
             If Format(Now, "%H").ToString = "24" Or Format(Now, "%H").ToString = "0" Then
                 panel_wait.Show()
                 flp_showHide.Visible = False

@@ -23,9 +23,10 @@ Public Class formOptions
 
         cb_theme.Items.Clear()
 
+        ' Mono puts a "/" before the folder name.
         Dim startIndex As Byte = (Application.StartupPath & "\data\themes\").ToString.Length
         For Each folderTheme As String In IO.Directory.GetDirectories(Application.StartupPath & "\data\themes\")
-            cb_theme.Items.Add(folderTheme.Substring(startIndex))
+            cb_theme.Items.Add(folderTheme.Substring(startIndex).TrimStart("/"c))
         Next
 
         cb_theme.SelectedItem = readLineTextFile(visuals.fileConfig, 7)
