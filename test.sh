@@ -8,7 +8,7 @@ source ./stubs/start-stubs.sh
 passed=0; failed=0; rc=0
 for t in Tests44 Tests42early Tests42later; do
   log=$(mktemp)
-  (cd "tests/$t/bin/Debug" && xvfb-run -a mono nunit3-console.exe "$t.dll" --inprocess --noresult) 2>&1 | tee "$log"
+  (cd "tests/$t/bin/Debug" && xvfb-run -a mono nunit3-console.exe "$t.dll" --inprocess --noresult --workers=0) 2>&1 | tee "$log"
   counts=$(grep -E "^ *Test Count:" "$log" | tail -1)
   if [ -z "$counts" ]; then echo "$t: the runner gave no count"; rc=1; continue; fi
   passed=$((passed + $(sed -E 's/.*Passed: ([0-9]+).*/\1/' <<< "$counts")))

@@ -49,7 +49,7 @@ Public Class formOptions
         For Each fi In aryFi
             ' The file name without ".txt" is what cb_language_SelectedIndexChanged turns back
             ' into a language file path.
-            cb_language.Items.Add(fi.ToString.Replace(".txt", ""))
+            cb_language.Items.Add(fi.Name.Replace(".txt", ""))
         Next
 
         cb_language.SelectedItem = readLineTextFile(visuals.fileConfig, 1)
