@@ -11,14 +11,10 @@ Public Class formOptions
         lbl_theme.Text = readLineTextFile(langPath, 44)
         cb_theme.Items.Clear()
 
-        ' This is the length of the themes path prefix. Substring(fix) cuts it off and leaves only
-        ' the folder name. A Byte holds at most 255.
-        Dim fix As Byte = CStr(Application.StartupPath & "\data\themes\").ToString.Length
-
         Dim subdirectoryEntries As String() = Directory.GetDirectories(Application.StartupPath & "\data\themes\")
         Dim subdirectory As String
         For Each subdirectory In subdirectoryEntries
-            cb_theme.Items.Add(subdirectory.Substring(fix))
+            cb_theme.Items.Add(Path.GetFileName(subdirectory))
         Next
         cb_theme.SelectedItem = readLineTextFile(fileConfig, 7)
 
@@ -32,7 +28,7 @@ Public Class formOptions
         Dim lang_file As IO.FileInfo
         For Each lang_file In lang_filesArray
             ' Replace removes every ".txt" in the name, not only the extension.
-            cb_language.Items.Add(lang_file.ToString.Replace(".txt", ""))
+            cb_language.Items.Add(lang_file.Name.Replace(".txt", ""))
         Next
 
         cb_language.SelectedItem = readLineTextFile(fileConfig, 1)

@@ -76,7 +76,6 @@ Partial Class frm_main
         Me.bt_discoverRecent = New System.Windows.Forms.Button()
         Me.bt_discoverAdvanced = New System.Windows.Forms.Button()
         Me.pnl_rss = New System.Windows.Forms.Panel()
-        Me.wb_rssNews = New System.Windows.Forms.WebBrowser()
         Me.rtb_soNews = New System.Windows.Forms.RichTextBox()
         Me.rtb_rssSeries = New System.Windows.Forms.RichTextBox()
         Me.panel_wait = New System.Windows.Forms.Panel()
@@ -88,6 +87,7 @@ Partial Class frm_main
         Me.tmr_changeImages = New System.Windows.Forms.Timer(Me.components)
         Me.tmr_updateSeries = New System.Windows.Forms.Timer(Me.components)
         Me.bWorker_getImages = New System.ComponentModel.BackgroundWorker()
+        Me.tray_so = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.flp_main_topMenu.SuspendLayout()
         Me.flp_main_leftMenu.SuspendLayout()
         Me.flp_bottomBar.SuspendLayout()
@@ -572,19 +572,12 @@ Partial Class frm_main
         '
         'pnl_rss
         '
-        Me.pnl_rss.Controls.Add(Me.wb_rssNews)
         Me.pnl_rss.Controls.Add(Me.rtb_soNews)
         Me.pnl_rss.Controls.Add(Me.rtb_rssSeries)
         Me.pnl_rss.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnl_rss.Name = "pnl_rss"
         Me.pnl_rss.Size = New System.Drawing.Size(883, 560)
         Me.pnl_rss.Visible = False
-        '
-        'wb_rssNews
-        '
-        Me.wb_rssNews.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.wb_rssNews.Name = "wb_rssNews"
-        Me.wb_rssNews.ScriptErrorsSuppressed = True
         '
         'rtb_soNews
         '
@@ -644,12 +637,15 @@ Partial Class frm_main
         '
         'tmr_updateSeries
         '
-        Me.tmr_updateSeries.Enabled = True
         Me.tmr_updateSeries.Interval = 120000
         '
         'bWorker_getImages
         '
         Me.bWorker_getImages.WorkerSupportsCancellation = True
+        '
+        'tray_so
+        '
+        Me.tray_so.Text = "SO 2017 4.4"
         '
         'frm_main
         '
@@ -752,4 +748,5 @@ Partial Class frm_main
     Friend WithEvents tmr_changeImages As Timer
     Friend WithEvents tmr_updateSeries As Timer
     Friend WithEvents bWorker_getImages As System.ComponentModel.BackgroundWorker
+    Friend WithEvents tray_so As NotifyIcon
 End Class

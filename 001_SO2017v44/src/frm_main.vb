@@ -35,6 +35,8 @@ Public Class frm_main
         tmr_changeImages.Enabled = readLineTextFile(fileConfig, 48)
         'program news
         tmr_rssGetSO.Enabled = readLineTextFile(fileConfig, 49)
+        'scheduled database update
+        tmr_updateSeries.Enabled = True
     End Sub
 
     ''' <summary>
@@ -70,7 +72,7 @@ Public Class frm_main
     Public Sub showWindow(window As String)
         pnl_rss.Visible = (window.ToLower = "rss")
         pnl_discoverMain.Visible = (window.ToLower = "discover")
-        pnl_middleView.Visible = Not (pnl_rss.Visible Or pnl_discoverMain.Visible)
+        pnl_middleView.Visible = (window.ToLower <> "rss" And window.ToLower <> "discover")
     End Sub
 
     ''' <summary>
@@ -122,6 +124,12 @@ Public Class frm_main
                     selectedSerieId = ""
                     selectedSeason = ""
                     selectedEpisode = ""
+                    rtb_serieDetails.Clear()
+                    pb_seriesDetailsBanner.ImageLocation = Nothing
+                    pb_seriesDetailsSeason.ImageLocation = Nothing
+                    pb_actor.ImageLocation = Nothing
+                    lbl_actorName.Text = ""
+                    lbl_actorRole.Text = ""
 
                     loadSeriesArray()
                     drawSeriesList()
@@ -171,10 +179,6 @@ Public Class frm_main
     Private Sub bt_filter_Click(sender As Object, e As EventArgs) Handles bt_filter.Click
         sortText = tb_filter.Text
         drawSeriesList()
-    End Sub
-
-    Private Sub tb_filter_KeyDown(sender As Object, e As KeyEventArgs) Handles tb_filter.KeyDown
-        If e.KeyCode = Keys.Enter Then bt_filter.PerformClick()
     End Sub
 #End Region
 
@@ -300,6 +304,7 @@ Public Class frm_main
     End Sub
 
     Private Sub bWorker_getImages_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bWorker_getImages.RunWorkerCompleted
+        If Not IsNothing(e.Error) Then showError("999", e.Error)
         If e.Cancelled Or Not IsNothing(e.Error) Then Exit Sub
         selectedSerieBanners.Clear()
         selectedSerieSeasons.Clear()
@@ -384,6 +389,14 @@ Public Class frm_main
     ''' Reads the news feed and shows its matching items as a page in the RSS view.
     ''' </summary>
     Private Sub showRssNews()
+        ' Made on first use, on the window's thread, as the page control wants a single-threaded
+        ' apartment; the workers that reach frm_main from their own thread build a hidden copy of
+        ' the window, which so goes without it.
+        If IsNothing(wb_rssNews) Then
+            wb_rssNews = New WebBrowser With {.Name = "wb_rssNews", .Dock = DockStyle.Fill, .ScriptErrorsSuppressed = True}
+            pnl_rss.Controls.Add(wb_rssNews)
+            wb_rssNews.BringToFront()
+        End If
         wb_rssNews.DocumentText = checkRSSFeedNews().ToString
         showWindow("rss")
     End Sub
@@ -434,6 +447,27 @@ Public Class frm_main
         frm_discoverAdvanced.ShowDialog()
     End Sub
 #End Region
+
+    ''' <summary>
+    ''' With minimize to tray on (config line 45), a minimized window leaves the taskbar for the
+    ''' tray icon; a double-click on the icon brings it back.
+    ''' </summary>
+    Private Sub frm_main_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+        If Me.WindowState = FormWindowState.Minimized AndAlso readLineTextFile(fileConfig, 45).ToLower = "true" Then
+            tray_so.Icon = Me.Icon
+            tray_so.Visible = True
+            Me.Visible = False
+            Me.ShowInTaskbar = False
+        End If
+    End Sub
+
+    Private Sub tray_so_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles tray_so.MouseDoubleClick
+        Me.Visible = True
+        Me.WindowState = FormWindowState.Normal
+        Me.BringToFront()
+        Me.ShowInTaskbar = True
+        tray_so.Visible = False
+    End Sub
 
     ''' <summary>
     ''' Checks every two minutes; on the first tick of a new day it starts the database update at

@@ -237,6 +237,12 @@ Public Class frm_serieConfig
 
     End Sub
 
+    Private Sub ckb_attributesRss_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_attributesRss.CheckedChanged
+        If selectedSerieId <> 0 Then
+            writeLineTextFile(getSerieConfig(selectedSerieId).serieConfigFile, 7, sender.checked.ToString.ToLower)
+        End If
+    End Sub
+
     Private Sub lbl_editSeriePath_Click(sender As Object, e As EventArgs) Handles lbl_editSeriePath.Click
         If selectedSerieId <> "" Then
             Dim serie As New Serie

@@ -18,7 +18,15 @@ Public Class formMain
     ''' </summary>
     Public Property selectedSerieSeasons As New List(Of String)
 
+    ''' <summary>
+    ''' Mono raises Load again whenever the window is made anew, as when ShowInTaskbar changes on
+    ''' going to the tray and back. The start runs once.
+    ''' </summary>
+    Private started As Boolean
+
     Private Sub formMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If started Then Exit Sub
+        started = True
 
         ' Runs before any data or theme is loaded.
         fileCommand.CheckForExistingInstance()

@@ -5,4 +5,19 @@ Public Module Forms44
             Return Global.SO_2017_v4._4.My.MyProject.Forms.frm_main
         End Get
     End Property
+    Friend ReadOnly Property frm_discoverAdvanced As frm_discoverAdvanced
+        Get
+            Return Global.SO_2017_v4._4.My.MyProject.Forms.frm_discoverAdvanced
+        End Get
+    End Property
+    Friend ReadOnly Property frm_trailers As frm_trailers
+        Get
+            Return Global.SO_2017_v4._4.My.MyProject.Forms.frm_trailers
+        End Get
+    End Property
+    Friend ReadOnly Property form_addSeries As form_addSeries
+        Get
+            Return Global.SO_2017_v4._4.My.MyProject.Forms.form_addSeries
+        End Get
+    End Property
 End Module

@@ -221,6 +221,7 @@ Module apiCommand
     ''' </summary>
     Private Sub bWorker_updateDatabaseDoWork(sender As Object, e As ComponentModel.DoWorkEventArgs) Handles bWorker_updateDatabase.DoWork
         bWorker_updateDatabase.WorkerReportsProgress = True
+        setUpdating(True)
         updatedSeries.Clear()
         Dim saved As List(Of Serie) = seriesList.ToList
         If saved.Count = 0 Then Exit Sub
@@ -258,7 +259,14 @@ Module apiCommand
             ' e.g. "Series updated: Harbor Lights, The Quiet Orchard", or "No series updated".
             MsgBox(If(updatedSeries.Count > 0, readLineTextFile(langPath, 47) & ": " & String.Join(", ", updatedSeries), readLineTextFile(langPath, 49)))
         End If
+        setUpdating(False)
         redrawSeriesList()
+    End Sub
+
+    'Sets the 4.2 formMain's updating, which keeps its update timer from starting a second update
+    Private Sub setUpdating(value As Boolean)
+        Dim mainForm As Object = Application.OpenForms(0)
+        If Not IsNothing(mainForm.GetType.GetProperty("updating")) Then mainForm.updating = value
     End Sub
 
 #End Region

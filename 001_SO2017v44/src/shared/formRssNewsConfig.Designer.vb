@@ -140,7 +140,7 @@ Partial Class formRssNewsConfig
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Name = "formRssNewsConfig"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "RSS News"
+        Me.Text = "RSS news settings"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

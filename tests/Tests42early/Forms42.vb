@@ -1,0 +1,70 @@
+''' <summary>
+''' The 4.2 program's own default form instance (My.Forms), which its code uses by name, and the
+''' answer that a test gives to a modal dialog that the program opens (MsgBox, InputBox, folder
+''' dialog). Linked into Tests42later too: both 4.2 programs have the same root namespace.
+''' </summary>
+Public Module Forms42
+    Friend ReadOnly Property formMain As formMain
+        Get
+            Return Global.SO_2017_v4._2.My.MyProject.Forms.formMain
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Shows formMain as the program starts it (formMain_Load) and waits for the series list.
+    ''' </summary>
+    Public Sub ShowMain()
+        If Not formMain.Visible Then formMain.Show()
+        Assert.That(WaitFor(Function() Not formMain.panel_wait.Visible), "the list is drawn")
+    End Sub
+
+    ''' <summary>Clicks a filter button and waits until the drawing worker has put the list.</summary>
+    Public Function ShownTags(filterButton As Control) As String()
+        WaitFor(Function() Not bWorker_drawSeriesList.IsBusy)
+        Click(filterButton)
+        Assert.That(WaitFor(Function() Not formMain.panel_wait.Visible), "the list is drawn " & bWorker_drawSeriesList.IsBusy & " " & formMain.panel_wait.Visible & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & f.Visible)))
+        Return formMain.flp_seriesList.Controls.Cast(Of Control).Select(Function(c) c.Tag.ToString).ToArray
+    End Function
+
+    ''' <summary>
+    ''' Runs an action of the program that opens a modal dialog, and gives the dialog its answer
+    ''' from a timer that runs in the dialog's own message loop. Returns the dialog's title and text.
+    ''' </summary>
+    Public Function AnswerDialog(programAction As Action, answer As Action(Of Form)) As String
+        Dim known As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
+        Dim seen As String = Nothing
+        Dim tmr As New Timer With {.Interval = 200}
+        AddHandler tmr.Tick, Sub()
+                                 Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Not known.Contains(f) AndAlso f.Visible)
+                                 If IsNothing(dialog) Then Return
+                                 tmr.Stop()
+                                 seen = dialog.Text & ": " & String.Join(" ", AllControls(dialog).Select(Function(c) c.Text))
+                                 answer(dialog)
+                             End Sub
+        tmr.Start()
+        Try
+            programAction()
+        Finally
+            tmr.Stop() : tmr.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>
+    ''' Clicks a control as the mouse does: its OnClick raises Click (the Bunifu buttons, labels and
+    ''' panels have no PerformClick; a check box also turns over).
+    ''' </summary>
+    Public Sub Click(ctrl As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctrl, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Types the text in the dialog's text box and presses its OK button.</summary>
+    Public Sub TypeAndAccept(dialog As Form, text As String)
+        AllControls(dialog).OfType(Of TextBox).First.Text = text
+        CType(dialog.AcceptButton, Button).PerformClick()
+    End Sub
+
+    Public Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+End Module
