@@ -10,10 +10,26 @@ Public Module Forms42
         End Get
     End Property
 
+    Friend ReadOnly Property formSeriesUpdated As formSeriesUpdated
+        Get
+            Return Global.SO_2017_v4._2.My.MyProject.Forms.formSeriesUpdated
+        End Get
+    End Property
+    Friend ReadOnly Property rssNewsReader As rssNewsReader
+        Get
+            Return Global.SO_2017_v4._2.My.MyProject.Forms.rssNewsReader
+        End Get
+    End Property
+
     ''' <summary>
     ''' Shows formMain as the program starts it (formMain_Load) and waits for the series list.
     ''' </summary>
     Public Sub ShowMain()
+        ' NUnit puts back its own synchronization context for each test: the program's background
+        ' workers report to the UI thread only through the one that Application.Run would give.
+        If Not TypeOf Threading.SynchronizationContext.Current Is WindowsFormsSynchronizationContext Then
+            Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
+        End If
         If Not formMain.Visible Then formMain.Show()
         Assert.That(WaitFor(Function() Not formMain.panel_wait.Visible), "the list is drawn")
     End Sub
@@ -22,7 +38,7 @@ Public Module Forms42
     Public Function ShownTags(filterButton As Control) As String()
         WaitFor(Function() Not bWorker_drawSeriesList.IsBusy)
         Click(filterButton)
-        Assert.That(WaitFor(Function() Not formMain.panel_wait.Visible), "the list is drawn " & bWorker_drawSeriesList.IsBusy & " " & formMain.panel_wait.Visible & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & f.Visible)))
+        Assert.That(WaitFor(Function() Not formMain.panel_wait.Visible), "the list is drawn")
         Return formMain.flp_seriesList.Controls.Cast(Of Control).Select(Function(c) c.Tag.ToString).ToArray
     End Function
 
@@ -38,7 +54,9 @@ Public Module Forms42
                                  Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Not known.Contains(f) AndAlso f.Visible)
                                  If IsNothing(dialog) Then Return
                                  tmr.Stop()
-                                 seen = dialog.Text & ": " & String.Join(" ", AllControls(dialog).Select(Function(c) c.Text))
+                                 ' A message box draws its text: it is kept in a field of the dialog.
+                                 seen = dialog.Text & ": " & String.Join(" ", AllControls(dialog).Select(Function(c) c.Text)) & " " &
+                                     String.Join(" ", dialog.GetType.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) f.GetValue(dialog)))
                                  answer(dialog)
                              End Sub
         tmr.Start()
@@ -61,6 +79,12 @@ Public Module Forms42
     ''' <summary>Types the text in the dialog's text box and presses its OK button.</summary>
     Public Sub TypeAndAccept(dialog As Form, text As String)
         AllControls(dialog).OfType(Of TextBox).First.Text = text
+        CType(dialog.AcceptButton, Button).PerformClick()
+    End Sub
+
+    ''' <summary>Picks the folder in a folder dialog's tree and presses OK.</summary>
+    Public Sub ChooseFolder(dialog As Form, folder As String)
+        CType(AllControls(dialog).OfType(Of TreeView).First, Object).SelectedPath = folder
         CType(dialog.AcceptButton, Button).PerformClick()
     End Sub
 

@@ -120,6 +120,15 @@ Public Class MainForm42Tests
     End Sub
 
     <Test>
+    Public Sub ChosenSeriesFolderIsSaved()
+        SelectSerie("7201")
+        Dim folder As String = Path.Combine(Application.StartupPath, "data")
+        AnswerDialog(Sub() Click(formMain.bt_editSeriePath), Sub(d) ChooseFolder(d, folder))
+        loadSeriesArray()
+        Assert.That(getSerie("7201").seriesPath, Iz.EqualTo(folder))
+    End Sub
+
+    <Test>
     Public Sub SeriesRssSettingsAreSavedAndShownAgain()
         SelectSerie("7201")
         formMain.tab_seriesExpanded.SelectedIndex = 3

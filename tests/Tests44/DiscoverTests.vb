@@ -47,7 +47,7 @@ Public Class DiscoverTests
     End Function
 
     Private Shared Sub WaitForDiscover()
-        Assert.That(WaitFor(Function() Not bWorker_drawDiscoverSeries.IsBusy And Not frm_main.panel_wait.Visible, 60), "discover finished")
+        Assert.That(WaitFor(Function() Not bWorker_drawDiscoverSeries.IsBusy And Not frm_main.panel_wait.Visible, 60), "discover finished" & bWorker_drawDiscoverSeries.IsBusy & frm_main.panel_wait.Visible & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name & f.Visible)))
     End Sub
 
     ''' <summary>Opens the advanced search from the discover menu, fills it in as a user and clicks search.</summary>

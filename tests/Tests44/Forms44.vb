@@ -20,4 +20,19 @@ Public Module Forms44
             Return Global.SO_2017_v4._4.My.MyProject.Forms.form_addSeries
         End Get
     End Property
+    Friend ReadOnly Property formSeriesRss As formSeriesRss
+        Get
+            Return Global.SO_2017_v4._4.My.MyProject.Forms.formSeriesRss
+        End Get
+    End Property
+    Friend ReadOnly Property formRssNewsConfig As formRssNewsConfig
+        Get
+            Return Global.SO_2017_v4._4.My.MyProject.Forms.formRssNewsConfig
+        End Get
+    End Property
+    Friend ReadOnly Property formRssAdvanced As formRssAdvanced
+        Get
+            Return Global.SO_2017_v4._4.My.MyProject.Forms.formRssAdvanced
+        End Get
+    End Property
 End Module

@@ -265,8 +265,8 @@ Module apiCommand
 
     'Sets the 4.2 formMain's updating, which keeps its update timer from starting a second update
     Private Sub setUpdating(value As Boolean)
-        Dim mainForm As Object = Application.OpenForms(0)
-        If Not IsNothing(mainForm.GetType.GetProperty("updating")) Then mainForm.updating = value
+        Dim mainForm As Object = If(Application.OpenForms.Count > 0, Application.OpenForms(0), Nothing)
+        If Not IsNothing(mainForm) AndAlso Not IsNothing(mainForm.GetType.GetProperty("updating")) Then mainForm.updating = value
     End Sub
 
 #End Region
