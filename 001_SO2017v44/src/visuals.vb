@@ -365,6 +365,7 @@ Module visuals
         ' This must be set before ReportProgress is called, or the call throws.
         bWorker_drawSeriesList.WorkerReportsProgress = True
         Dim i As Integer = 0
+        tempSeriesPanels.Clear()
         If seriesList.Count = 0 Then
             Exit Sub
         End If
@@ -395,7 +396,6 @@ Module visuals
             End Select
         Next
 
-        tempSeriesPanels.Clear()
         seriesListtemp.Sort()
         For Each serie As Serie In seriesListtemp
             Dim seriesPanel As New Panel 'Panel for each serie

@@ -34,6 +34,18 @@ Public Module Forms42
         Assert.That(WaitFor(Function() Not formMain.panel_wait.Visible), "the list is drawn")
     End Sub
 
+    ''' <summary>
+    ''' Starts formMain again as a new run of the program: the window is closed and the lock that the
+    ''' last run holds (CheckForExistingInstance, 4.2 later) is let go, as when that run ends.
+    ''' </summary>
+    Public Sub RestartMain()
+        formMain.Close()
+        Dim held As IDisposable = GetType(formMain).Assembly.GetType("SO_2017_v4._2.fileCommand").GetField("instanceLock",
+            Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        If held IsNot Nothing Then held.Dispose()
+        ShowMain()
+    End Sub
+
     ''' <summary>Clicks a filter button and waits until the drawing worker has put the list.</summary>
     Public Function ShownTags(filterButton As Control) As String()
         WaitFor(Function() Not bWorker_drawSeriesList.IsBusy)
@@ -76,15 +88,28 @@ Public Module Forms42
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctrl, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Opens the options with formMain's button, does the steps in them and closes them; an error of
+    ''' the steps is thrown here once the options are closed.
+    ''' </summary>
+    Public Sub InOptions(steps As Action(Of formOptions))
+        Dim failure As Exception = Nothing
+        Dim shown As String = AnswerDialog(Sub() Click(formMain.button_Options), Sub(d)
+                                                                                   Try
+                                                                                       steps(CType(d, formOptions))
+                                                                                   Catch ex As Exception
+                                                                                       failure = ex
+                                                                                   Finally
+                                                                                       d.Close()
+                                                                                   End Try
+                                                                               End Sub)
+        Assert.That(shown, Iz.Not.Null, "the options are shown")
+        If failure IsNot Nothing Then Throw New Exception("in the options", failure)
+    End Sub
+
     ''' <summary>Types the text in the dialog's text box and presses its OK button.</summary>
     Public Sub TypeAndAccept(dialog As Form, text As String)
         AllControls(dialog).OfType(Of TextBox).First.Text = text
-        CType(dialog.AcceptButton, Button).PerformClick()
-    End Sub
-
-    ''' <summary>Picks the folder in a folder dialog's tree and presses OK.</summary>
-    Public Sub ChooseFolder(dialog As Form, folder As String)
-        CType(AllControls(dialog).OfType(Of TreeView).First, Object).SelectedPath = folder
         CType(dialog.AcceptButton, Button).PerformClick()
     End Sub
 

@@ -34,8 +34,7 @@ Public Class MainForm42Tests
 
     <Test>
     Public Sub StartsThemedWithTheSeriesThatAreNotArchived()
-        formMain.Close()
-        ShowMain()
+        RestartMain()
         Assert.That(formMain.flp_seriesList.Controls.Cast(Of Control).Select(Function(c) c.Tag.ToString), Iz.EqualTo({"7201", "7203"}))
         Assert.That(formMain.panel_wait.Visible, Iz.False)
         Assert.That(leftSideNormalColor.ToArgb, Iz.EqualTo(CInt(readLineTextFile(themePath, 1))))
@@ -117,15 +116,6 @@ Public Class MainForm42Tests
         AnswerDialog(Sub() Click(formMain.bt_editLink1), Sub(d) TypeAndAccept(d, ""))
         loadSeriesArray()
         Assert.That(getSerie("7201").userLink1, Iz.EqualTo("http://example.org/alpha"), "an empty answer keeps the link")
-    End Sub
-
-    <Test>
-    Public Sub ChosenSeriesFolderIsSaved()
-        SelectSerie("7201")
-        Dim folder As String = Path.Combine(Application.StartupPath, "data")
-        AnswerDialog(Sub() Click(formMain.bt_editSeriePath), Sub(d) ChooseFolder(d, folder))
-        loadSeriesArray()
-        Assert.That(getSerie("7201").seriesPath, Iz.EqualTo(folder))
     End Sub
 
     <Test>

@@ -11,7 +11,7 @@ Public Class Rss42Tests
     Public Sub ShowMainWithNoRssItems()
         savedConfig = File.ReadAllText(configFile)
         ShowMain()
-        rssItemsList.Clear()
+        rssItemsList.Clear() : rssNewsItemsList.Clear()
         formSeriesUpdated.lb_seriesUpdated.Items.Clear()
     End Sub
 

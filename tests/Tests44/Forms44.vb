@@ -35,4 +35,19 @@ Public Module Forms44
             Return Global.SO_2017_v4._4.My.MyProject.Forms.formRssAdvanced
         End Get
     End Property
+    Friend ReadOnly Property frm_serieConfig As frm_serieConfig
+        Get
+            Return Global.SO_2017_v4._4.My.MyProject.Forms.frm_serieConfig
+        End Get
+    End Property
+    Friend ReadOnly Property formOptions As formOptions
+        Get
+            Return Global.SO_2017_v4._4.My.MyProject.Forms.formOptions
+        End Get
+    End Property
+    Friend ReadOnly Property formColorPicker As formColorPicker
+        Get
+            Return Global.SO_2017_v4._4.My.MyProject.Forms.formColorPicker
+        End Get
+    End Property
 End Module

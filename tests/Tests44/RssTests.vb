@@ -11,7 +11,9 @@ Public Class RssTests
     Public Sub ShowMainWithNoRssItems()
         savedConfig = File.ReadAllText(configFile)
         If Not frm_main.Visible Then frm_main.Show()
-        rssItemsList.Clear()
+        Assert.That(WaitFor(Function() Not frm_main.panel_wait.Visible), "the main window is free")
+        frm_main.showWindow("series")
+        rssItemsList.Clear() : rssNewsItemsList.Clear() : rssSONews.Clear()
     End Sub
 
     <TearDown>
@@ -60,6 +62,21 @@ Public Class RssTests
         Assert.That(formSeriesRss.Visible And formSeriesRss.lb_seriesRss.Items.Count = 2, "the window lists both items")
         Assert.That(frm_main.pnl_rss.Visible, "the RSS view is shown")
         Assert.That(frm_main.rtb_rssSeries.Text, Does.Contain("title: Harbor Lights S02E05 720p").And.Contains("link: ").And.Contains("url: "))
+    End Sub
+
+    <Test>
+    Public Sub AFeedThatCannotBeReadIsLoggedAndShowsNothing()
+        ResetSeries(MakeSerie("7401", "Harbor Lights"))
+        SetSerieRss("7401", "true", "true", "title", "harbor;lights", "", "[link]", "false", "", "", "", "")
+        writeLineTextFile(configFile, 28, readLineTextFile(configFile, 28) & "-missing")
+        Dim errorLog As String = Path.Combine(Application.StartupPath, "data", "error.log")
+        Dim logged As Integer = If(File.Exists(errorLog), File.ReadAllText(errorLog).Length, 0)
+
+        frm_main.bt_topMenu_rss.PerformClick()
+
+        Assert.That(rssItemsList, Iz.Empty)
+        Assert.That(Application.OpenForms.OfType(Of formSeriesRss).Any(Function(f) f.Visible), Iz.False)
+        Assert.That(File.ReadAllText(errorLog).Substring(logged), Does.Contain("Failed to connect to RSS feed"))
     End Sub
 
     <Test>

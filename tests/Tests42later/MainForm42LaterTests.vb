@@ -1,0 +1,110 @@
+''' <summary>
+''' 4.2 later formMain as the user works it (jobs 1, 5, 7 and 8 of shared/JOBS.md); the shared 4.2
+''' visuals are tested once, with 4.2 early, and 003's own jobs in Later42Tests and UpdateTimerTests.
+''' </summary>
+<TestFixture>
+Public Class MainForm42LaterTests
+    Private savedConfig As String
+    Private ReadOnly configFile As String = Path.Combine(Application.StartupPath, "data", "SO2017.cfg")
+
+    <SetUp>
+    Public Sub ThreeSeries()
+        savedConfig = File.ReadAllText(configFile)
+        Dim archived As Serie = MakeSerie("7302", "Beta Archived")
+        archived.arquived = "true"
+        Dim allSeen As Serie = MakeSerie("7303", "Gamma Seen")
+        For Each ep In allSeen.episodes.Where(Function(x) x.airedSeason = "1")
+            ep.viewed = "true"
+        Next
+        ResetSeries(MakeSerie("7301", "Alpha"), archived, allSeen)
+        selectedSerieId = "" : selectedSeason = "" : selectedEpisode = ""
+        ShowMain()
+        formMain.tb_filter.Text = ""
+        ShownTags(formMain.bt_allSeries)
+    End Sub
+
+    <TearDown>
+    Public Sub PutConfigBack()
+        File.WriteAllText(configFile, savedConfig)
+    End Sub
+
+    Private Sub SelectSerie(id As String)
+        Click(formMain.flp_seriesList.Controls.Cast(Of Control).First(Function(p) p.Tag.ToString = id))
+    End Sub
+
+    <Test>
+    Public Sub StartsThemedWithTheSeriesThatAreNotArchived()
+        RestartMain()
+        Assert.That(formMain.flp_seriesList.Controls.Cast(Of Control).Select(Function(c) c.Tag.ToString), Iz.EqualTo({"7301", "7303"}))
+        Assert.That(leftSideNormalColor.ToArgb, Iz.EqualTo(CInt(readLineTextFile(themePath, 1))))
+        Assert.That(formMain.BackColor, Iz.EqualTo(leftSideNormalColor))
+    End Sub
+
+    <Test>
+    Public Sub FiltersShowArchivedToSeeAllAndTheNameFilterKeepsTheType()
+        Assert.That(ShownTags(formMain.bt_archive), Iz.EqualTo({"7302"}))
+        Assert.That(ShownTags(formMain.bt_toSee), Iz.EqualTo({"7301"}))
+        Assert.That(ShownTags(formMain.bt_allSeries), Iz.EqualTo({"7301", "7303"}))
+        formMain.tb_filter.Text = "ALP"
+        Assert.That(ShownTags(formMain.bt_filter), Iz.EqualTo({"7301"}))
+        ShownTags(formMain.bt_archive)
+        formMain.tb_filter.Text = "beta"
+        Assert.That(ShownTags(formMain.bt_filter), Iz.EqualTo({"7302"}), "the name filter stays on archived series")
+    End Sub
+
+    <Test>
+    Public Sub ExpandShowsTheRightSideAndKeepsItInTheConfigAndOnTopToggles()
+        writeLineTextFile(fileConfig, 25, "false")
+        loadTheme()
+        Dim narrow As Integer = formMain.Width
+        Click(formMain.button_expandRightSide)
+        Assert.That(expanded, Iz.EqualTo("true"))
+        Assert.That(readLineTextFile(fileConfig, 25), Iz.EqualTo("true"))
+        Assert.That(formMain.flp_rightSide.Visible And formMain.Width > narrow, "the right side is shown")
+        Click(formMain.button_expandRightSide)
+        Assert.That(readLineTextFile(fileConfig, 25), Iz.EqualTo("false"))
+        Assert.That(formMain.flp_rightSide.Visible, Iz.False)
+
+        Click(formMain.button_onTop)
+        Assert.That(formMain.TopMost, Iz.True)
+        Click(formMain.button_onTop)
+        Assert.That(formMain.TopMost, Iz.False)
+    End Sub
+
+    <Test>
+    Public Sub EditedLinkIsSavedWithAScheme()
+        SelectSerie("7301")
+        AnswerDialog(Sub() Click(formMain.bt_editLink1), Sub(d) TypeAndAccept(d, "example.org/alpha"))
+        AnswerDialog(Sub() Click(formMain.bt_editLink2), Sub(d) TypeAndAccept(d, "https://example.org/two"))
+        loadSeriesArray()
+        Assert.That(getSerie("7301").userLink1, Iz.EqualTo("http://example.org/alpha"))
+        Assert.That(getSerie("7301").userLink2, Iz.EqualTo("https://example.org/two"))
+    End Sub
+
+    <Test>
+    Public Sub SeriesRssSettingsAreSavedAndNeedASelection()
+        Assert.That(AnswerDialog(Sub() Click(formMain.lbl_SaveSerieRSS), Sub(d) d.Close()), Iz.Null, "nothing is said with no series selected")
+
+        SelectSerie("7301")
+        formMain.tab_seriesExpanded.SelectedIndex = 1
+        formMain.tb_elementToMatch.Text = "title"
+        formMain.tb_keywordsRss.Text = "alpha;720p"
+        formMain.tb_notKeywordsRss.Text = "cam"
+        formMain.rtb_elementsAndCommands.Text = "[link;download>c:\dl]" & vbLf & "[title]"
+        formMain.tb_attributeToMatch.Text = "enclosure"
+        formMain.rtb_attributesAndCommands.Text = "[url;run>c:\run.exe]"
+        formMain.tb_rssNameSpace.Text = "torrent"
+        formMain.tb_rssNameSpaceLink.Text = "http://ns.example.org"
+        Dim shown As String = AnswerDialog(Sub() Click(formMain.lbl_SaveSerieRSS), Sub(d) d.Close())
+        Assert.That(shown, Does.Contain(readLineTextFile(langPath, 67)), "the user is told that it is saved")
+
+        Dim serieConfigFile As String = getSerieConfig("7301").serieConfigFile
+        Assert.That({3, 4, 5, 6, 8, 9, 10, 11}.Select(Function(n) readLineTextFile(serieConfigFile, n)), Iz.EqualTo(
+            {"title", "alpha;720p", "cam", "[link;download>c:\dl][title]", "enclosure", "[url;run>c:\run.exe]", "torrent", "http://ns.example.org"}))
+        formMain.tab_seriesExpanded.SelectedIndex = 0
+        formMain.tb_keywordsRss.Text = ""
+        formMain.tab_seriesExpanded.SelectedIndex = 1
+        Assert.That(formMain.tb_keywordsRss.Text, Iz.EqualTo("alpha;720p"))
+    End Sub
+
+End Class
