@@ -113,6 +113,13 @@ Public Module Forms42
         CType(dialog.AcceptButton, Button).PerformClick()
     End Sub
 
+    ''' <summary>Picks the top folder of a folder dialog's tree (the desktop folder) and presses OK.</summary>
+    Public Sub ChooseTopFolder(dialog As Form)
+        Dim tree As TreeView = AllControls(dialog).OfType(Of TreeView).First
+        tree.SelectedNode = tree.Nodes(0)
+        CType(dialog.AcceptButton, Button).PerformClick()
+    End Sub
+
     Public Function AllControls(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function

@@ -105,13 +105,17 @@ Public Class MainForm42Tests
     End Sub
 
     <Test>
-    Public Sub EditedLinkIsSavedWithAScheme()
+    Public Sub EditedLinksAndChosenFolderAreSaved()
         SelectSerie("7201")
         AnswerDialog(Sub() Click(formMain.bt_editLink1), Sub(d) TypeAndAccept(d, "example.org/alpha"))
         AnswerDialog(Sub() Click(formMain.bt_editLink2), Sub(d) TypeAndAccept(d, "https://example.org/two"))
         loadSeriesArray()
         Assert.That(getSerie("7201").userLink1, Iz.EqualTo("http://example.org/alpha"))
         Assert.That(getSerie("7201").userLink2, Iz.EqualTo("https://example.org/two"))
+
+        AnswerDialog(Sub() Click(formMain.bt_editSeriePath), AddressOf ChooseTopFolder)
+        loadSeriesArray()
+        Assert.That(getSerie("7201").seriesPath, Iz.EqualTo(Environment.GetFolderPath(Environment.SpecialFolder.Desktop)))
 
         AnswerDialog(Sub() Click(formMain.bt_editLink1), Sub(d) TypeAndAccept(d, ""))
         loadSeriesArray()

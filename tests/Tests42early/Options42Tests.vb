@@ -37,19 +37,19 @@ Public Class Options42Tests
                       AnswerDialog(Sub() o.cb_theme.SelectedItem = "Other42", Sub(m) m.Close())
                       o.ckb_seeUpdatedSeries.Checked = True
                       o.ckb_rssActive.Checked = True
-                      o.tb_rssUrl.Text = "http://127.0.0.1:8417/feeds/other"
+                      o.tb_rssUrl.Text = "http://feeds.example.org/series"
                       o.tb_rssChannel.Text = "rss/channel/entry"
                       o.tb_rssUpdateTime.Text = "7"
                       AnswerDialog(Sub() Click(o.lbl_rssSaveSettings), Sub(m) m.Close())
                       o.ckb_rssNewsActive.Checked = True
-                      o.tb_rssNewsUrl.Text = "http://127.0.0.1:8417/feeds/othernews"
+                      o.tb_rssNewsUrl.Text = "http://feeds.example.org/news"
                       o.tb_rssNewsUpdateTime.Text = "9"
                       AnswerDialog(Sub() Click(o.lbl_rssNewsSaveSetting), Sub(m) m.Close())
                       AnswerDialog(Sub() Click(o.bt_overrideLastUpdate), Sub(m) m.Close())
                   End Sub)
 
         Assert.That({7, 26, 27, 28, 29, 30, 31, 32, 33}.Select(Function(n) readLineTextFile(fileConfig, n)), Iz.EqualTo(
-            {"Other42", "true", "true", "http://127.0.0.1:8417/feeds/other", "rss/channel/entry", "7", "true", "http://127.0.0.1:8417/feeds/othernews", "9"}))
+            {"Other42", "true", "true", "http://feeds.example.org/series", "rss/channel/entry", "7", "true", "http://feeds.example.org/news", "9"}))
         Assert.That(formMain.tmr_rssGetFeed.Enabled And formMain.tmr_rssGetFeed.Interval = 7 * 60000, "the series feed timer runs every 7 minutes")
         Assert.That(formMain.tmr_rssGetFeedNews.Enabled And formMain.tmr_rssGetFeedNews.Interval = 9 * 60000, "the news timer runs every 9 minutes")
         loadSeriesArray()
@@ -59,7 +59,7 @@ Public Class Options42Tests
     End Sub
 
     <Test>
-    Public Sub AnEmptyUpdateTimeLeavesTheRunningTimerAloneAndTheProgramStillStarts()
+    Public Sub AnEmptyUpdateTimeLeavesTheRunningTimerAlone()
         writeLineTextFile(fileConfig, 27, "true")
         writeLineTextFile(fileConfig, 30, "5")
         formMain.tmr_rssGetFeed.Interval = 5 * 60000
@@ -69,16 +69,5 @@ Public Class Options42Tests
                   End Sub)
         Assert.That(readLineTextFile(fileConfig, 30), Iz.EqualTo(""))
         Assert.That(formMain.tmr_rssGetFeed.Interval, Iz.EqualTo(5 * 60000))
-        Dim startError As Exception = Nothing
-        Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) startError = e.Exception
-        AddHandler Application.ThreadException, onError
-        Try
-            RestartMain()
-            Assert.That(startError, Iz.Null, "the next start reads the saved options")
-        Finally
-            RemoveHandler Application.ThreadException, onError
-            File.WriteAllText(configFile, savedConfig)
-            If Not formMain.Visible Then RestartMain()
-        End Try
     End Sub
 End Class

@@ -72,13 +72,17 @@ Public Class MainForm42LaterTests
     End Sub
 
     <Test>
-    Public Sub EditedLinkIsSavedWithAScheme()
+    Public Sub EditedLinksAndChosenFolderAreSaved()
         SelectSerie("7301")
         AnswerDialog(Sub() Click(formMain.bt_editLink1), Sub(d) TypeAndAccept(d, "example.org/alpha"))
         AnswerDialog(Sub() Click(formMain.bt_editLink2), Sub(d) TypeAndAccept(d, "https://example.org/two"))
         loadSeriesArray()
         Assert.That(getSerie("7301").userLink1, Iz.EqualTo("http://example.org/alpha"))
         Assert.That(getSerie("7301").userLink2, Iz.EqualTo("https://example.org/two"))
+
+        AnswerDialog(Sub() Click(formMain.bt_editSeriePath), AddressOf ChooseTopFolder)
+        loadSeriesArray()
+        Assert.That(getSerie("7301").seriesPath, Iz.EqualTo(Environment.GetFolderPath(Environment.SpecialFolder.Desktop)))
     End Sub
 
     <Test>

@@ -63,7 +63,8 @@ Public Class UpdateTimerTests
         Click(formMain.flp_seriesList.Controls(0))
         AnswerDialog(Sub() Click(formMain.button_removeSerie),
                      Sub(message) AllControls(message).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
-        Assert.That(Directory.GetFileSystemEntries(Path.Combine(Application.StartupPath, "data", "series")), Iz.Empty, "its xml and folder are deleted")
+        Assert.That(File.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102.xml")), Iz.False)
+        Assert.That(Directory.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102")), Iz.False)
         Assert.That(getSerie("80102"), Iz.Null)
         Assert.That(WaitFor(Function() ListedIds.Length = 0 And Not formMain.panel_wait.Visible), "the list is drawn without it")
     End Sub

@@ -137,7 +137,6 @@ Public Class DiscoverTests
             lb_trailer_Click(New Label With {.Tag = "5001"}, EventArgs.Empty)
             Assert.That(frm_trailers.Visible, Iz.True)
             Assert.That(frm_trailers.lb_trailers.Items, Iz.EqualTo(trailers.Select(Function(v) CStr(v("name")))))
-
         Finally
             frm_trailers.Close()
         End Try

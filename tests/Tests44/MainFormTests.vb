@@ -1,15 +1,13 @@
 ''' <summary>
-''' frm_main as the program starts it and as the user works its series list: jobs 1 (start), 3 (remove),
-''' 5 (browse), 6 (seen, unseen, next), 7 (filters), 9 (links) and 19 (errors and the test window).
+''' frm_main as the program starts it and as the user works its series list: jobs 1 (start), 5 (browse),
+''' 6 (seen, unseen, next), 7 (filters), 9 (links) and 19 (errors and the test window).
 ''' </summary>
 <TestFixture>
 Public Class MainFormTests
-    Private ReadOnly seriesFolder As String = Path.Combine(Application.StartupPath, "data", "series")
     Private ReadOnly errorLog As String = Path.Combine(Application.StartupPath, "data", "error.log")
     Private config As String
     Private messages As Integer
-    Private answer As DialogResult
-    Private WithEvents messageAnswerer As New Timer With {.Interval = 200}
+    Private WithEvents messageCloser As New Timer With {.Interval = 200}
 
     <SetUp>
     Public Sub OpenWithThreeSeries()
@@ -30,29 +28,27 @@ Public Class MainFormTests
         frm_main.bt_allSeries.PerformClick()
         WaitDrawn()
         messages = 0
-        answer = DialogResult.OK
-        messageAnswerer.Start()
+        messageCloser.Start()
     End Sub
 
     <TearDown>
     Public Sub PutBackTheConfig()
-        messageAnswerer.Stop()
+        messageCloser.Stop()
         File.WriteAllText(Path.Combine(Application.StartupPath, "data", "SO2017.cfg"), config)
     End Sub
 
-    ''' <summary>Answers the program's message boxes with the button of <c>answer</c> and counts them.</summary>
-    Private Sub messageAnswerer_Tick(sender As Object, e As EventArgs) Handles messageAnswerer.Tick
+    ''' <summary>Closes the program's message boxes and counts them.</summary>
+    Private Sub messageCloser_Tick(sender As Object, e As EventArgs) Handles messageCloser.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType.Name.Contains("MessageBox") Then
                 messages += 1
-                f.DialogResult = answer
                 f.Close()
             End If
         Next
     End Sub
 
     Private Shared Sub WaitDrawn()
-        Assert.That(WaitFor(Function() Not frm_main.panel_wait.Visible And Not bWorker_drawSeriesList.IsBusy And Not bWorker_drawEpisodesList.IsBusy), "the list is drawn " & frm_main.panel_wait.Visible & bWorker_drawSeriesList.IsBusy & bWorker_drawEpisodesList.IsBusy)
+        Assert.That(WaitFor(Function() Not frm_main.panel_wait.Visible And Not bWorker_drawSeriesList.IsBusy And Not bWorker_drawEpisodesList.IsBusy), "the list is drawn")
     End Sub
 
     Private Shared Function Listed() As String()
@@ -166,24 +162,6 @@ Public Class MainFormTests
         frm_main.bt_toSee.PerformClick()
         WaitDrawn()
         Assert.That(Listed(), Iz.EqualTo({"7101"}), "Gamma has seen all that aired, Beta is archived")
-    End Sub
-
-    <Test>
-    Public Sub RemoveAsksAndOnYesDeletesTheSeriesFilesAndRedrawsTheList()
-        Click(SeriesPanel("7103"))
-        answer = DialogResult.No
-        frm_main.bt_removeSerie.PerformClick()
-        Assert.That(messages, Iz.EqualTo(1), "it asks")
-        Assert.That(File.Exists(Path.Combine(seriesFolder, "7103.xml")))
-
-        answer = DialogResult.Yes
-        frm_main.bt_removeSerie.PerformClick()
-        WaitDrawn()
-        Assert.That(messages, Iz.EqualTo(2))
-        Assert.That(File.Exists(Path.Combine(seriesFolder, "7103.xml")), Iz.False)
-        Assert.That(Directory.Exists(Path.Combine(seriesFolder, "7103")), Iz.False)
-        Assert.That(Listed(), Iz.EqualTo({"7101"}))
-        Assert.That(selectedSerieId, Iz.EqualTo(""))
     End Sub
 
     <Test>

@@ -1,0 +1,62 @@
+''' <summary>
+''' 4.2 early jobs 2, 3 and 4 (add, remove and update a series from formMain's buttons, the token kept
+''' fresh by tmr_refreshToken), against the series database stand-in. (4.2 later has its own formMain:
+''' tests/Tests42later/UpdateTimerTests.vb.)
+''' </summary>
+<TestFixture>
+Public Class SeriesDb42Tests
+    <SetUp>
+    Public Sub OpenWithNoSeries()
+        ResetSeries()
+        ShowMain()
+        Assert.That(WaitFor(Function() Not bWorker_updateDatabase.IsBusy And Not bWorker_drawSeriesList.IsBusy), "the program is free")
+    End Sub
+
+    Private Shared Function ListedIds() As String()
+        Return formMain.flp_seriesList.Controls.Cast(Of Control).Select(Function(c) c.Tag.ToString).ToArray
+    End Function
+
+    <Test>
+    Public Sub AddUpdateAndRemoveFromTheMainWindow()
+        AnswerDialog(Sub() Click(formMain.button_addSerie),
+                     Sub(d)
+                         Dim search As form_addSeries = CType(d, form_addSeries)
+                         search.tb_searchSerie.Text = "orchard"
+                         search.bt_searchSerie.PerformClick()
+                         search.lb_searchResults.SelectedIndex = 0
+                         AnswerDialog(Sub() search.bt_addSerie.PerformClick(), Sub(message) message.Close())
+                         If search.Visible Then search.Close()
+                     End Sub)
+        Assert.That(File.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102.xml")))
+        Assert.That(WaitFor(Function() ListedIds.SequenceEqual({"80102"}) And Not formMain.panel_wait.Visible), "the added series is listed")
+
+        ' Edited here and its last update overridden, the update fetches it again.
+        Dim serie As Serie = getSerie("80102")
+        Dim fetched As String = serie.episodes(0).episodeName
+        serie.episodes(0).episodeName = "Edited here"
+        serie.lastUpdated = "1"
+        writeSerieToXml(serie)
+        loadSeriesArray()
+        Click(formMain.bt_updateDb)
+        Assert.That(WaitFor(Function() Not bWorker_updateDatabase.IsBusy And Not bWorker_drawSeriesList.IsBusy And Not formMain.panel_wait.Visible, 60), "the update ends")
+        loadSeriesArray()
+        Assert.That(getSerie("80102").episodes(0).episodeName, Iz.EqualTo(fetched))
+
+        Click(formMain.flp_seriesList.Controls(0))
+        AnswerDialog(Sub() Click(formMain.button_removeSerie),
+                     Sub(message) AllControls(message).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
+        Assert.That(File.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102.xml")), Iz.False)
+        Assert.That(Directory.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102")), Iz.False)
+        Assert.That(getSerie("80102"), Iz.Null)
+        Assert.That(WaitFor(Function() ListedIds.Length = 0 And Not formMain.panel_wait.Visible), "the list is drawn without it")
+    End Sub
+
+    <Test>
+    Public Sub TokenTimerPutsAFreshToken()
+        apiToken = ""
+        searchSeries("orchard")
+        Dim first As String = apiToken
+        formMain.GetType.GetMethod("tmr_refreshToken_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(formMain, {formMain.tmr_refreshToken, EventArgs.Empty})
+        Assert.That(apiToken, Iz.Not.Empty.And.Not.EqualTo(first))
+    End Sub
+End Class
