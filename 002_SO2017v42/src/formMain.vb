@@ -134,18 +134,19 @@ Public Class formMain
         If expanded = "true" Then
             expanded = "false"
             Me.flp_rightSide.Visible = False
-            ' The width moves in steps of 50, so collapsing ends at 577, not 574, and expanding
-            ' ends at 924, not 927, because 353 is not a multiple of 50. The panel is hidden
-            ' before shrinking and shown only after growing.
+            ' The width moves in steps of 50, then fits the panels as the font scaled them. The
+            ' panel is hidden before shrinking and shown only after growing.
             For formWidth As Integer = 927 To 574 Step -50
                 Me.Width = formWidth
             Next
+            Me.Width = flp_leftSide.Right + (Me.Width - Me.ClientSize.Width)
             writeLineTextFile(fileConfig, 25, "false")
         Else
             expanded = "true"
             For formWidth As Integer = 574 To 927 Step 50
                 Me.Width = formWidth
             Next
+            Me.Width = flp_backMostRightside.Right + (Me.Width - Me.ClientSize.Width)
             Me.flp_rightSide.Visible = True
             writeLineTextFile(fileConfig, 25, "true")
         End If

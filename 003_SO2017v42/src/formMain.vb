@@ -143,12 +143,14 @@ Public Class formMain
             For i = 1105 To 570 Step -5
                 Me.Width = i
             Next
+            Me.Width = flp_leftSide.Right + (Me.Width - Me.ClientSize.Width)
             writeLineTextFile(fileConfig, 25, "false")
         Else
             expanded = "true"
             For i = 570 To 1105 Step 5
                 Me.Width = i
             Next
+            Me.Width = flp_backMostRightside.Right + (Me.Width - Me.ClientSize.Width)
             flp_rightSide.Visible = True
             writeLineTextFile(fileConfig, 25, "true")
         End If

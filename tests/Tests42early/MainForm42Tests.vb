@@ -72,10 +72,11 @@ Public Class MainForm42Tests
         Assert.That(expanded, Iz.EqualTo("true"))
         Assert.That(readLineTextFile(fileConfig, 25), Iz.EqualTo("true"))
         Assert.That(formMain.flp_rightSide.Visible, Iz.True)
-        Assert.That(formMain.Width, Iz.GreaterThan(narrow))
+        Assert.That(formMain.ClientSize.Width, Iz.EqualTo(formMain.flp_backMostRightside.Right), "the whole right side fits")
         Click(formMain.button_expandRightSide)
         Assert.That(readLineTextFile(fileConfig, 25), Iz.EqualTo("false"))
         Assert.That(formMain.flp_rightSide.Visible, Iz.False)
+        Assert.That(formMain.Width, Iz.EqualTo(narrow), "the left side with its expand button fits")
 
         Click(formMain.button_onTop)
         Assert.That(formMain.TopMost, Iz.True)

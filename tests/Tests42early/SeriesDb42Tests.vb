@@ -49,6 +49,7 @@ Public Class SeriesDb42Tests
         Assert.That(Directory.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102")), Iz.False)
         Assert.That(getSerie("80102"), Iz.Null)
         Assert.That(WaitFor(Function() ListedIds.Length = 0 And Not formMain.panel_wait.Visible), "the list is drawn without it")
+        Assert.That(formMain.flp_seasons.Controls, Iz.Empty, "none of its seasons stays to be clicked")
     End Sub
 
     <Test>

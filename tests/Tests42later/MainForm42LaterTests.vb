@@ -60,10 +60,11 @@ Public Class MainForm42LaterTests
         Click(formMain.button_expandRightSide)
         Assert.That(expanded, Iz.EqualTo("true"))
         Assert.That(readLineTextFile(fileConfig, 25), Iz.EqualTo("true"))
-        Assert.That(formMain.flp_rightSide.Visible And formMain.Width > narrow, "the right side is shown")
+        Assert.That(formMain.flp_rightSide.Visible And formMain.ClientSize.Width = formMain.flp_backMostRightside.Right, "the whole right side is shown")
         Click(formMain.button_expandRightSide)
         Assert.That(readLineTextFile(fileConfig, 25), Iz.EqualTo("false"))
         Assert.That(formMain.flp_rightSide.Visible, Iz.False)
+        Assert.That(formMain.Width, Iz.EqualTo(narrow), "the left side with its expand button fits")
 
         Click(formMain.button_onTop)
         Assert.That(formMain.TopMost, Iz.True)

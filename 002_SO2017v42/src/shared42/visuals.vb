@@ -288,6 +288,7 @@ Module visuals
             .prg_wait.Value = 0
             .panel_wait.Hide()
             .flp_showHide.Visible = True
+            If selectedSerieId = "" Then .flp_seasons.Controls.Clear() : .flp_episodesList.Controls.Clear()
             If expanded = "true" And selectedSerieId <> "" Then .flp_rightSide.Show()
         End With
     End Sub
