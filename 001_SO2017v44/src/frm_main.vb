@@ -126,6 +126,8 @@ Public Class frm_main
                     selectedEpisode = ""
                     rtb_serieDetails.Clear()
                     pb_seriesDetailsBanner.ImageLocation = Nothing
+                    pb_seriesDetailsBanner.Image = Nothing
+                    bt_serieImdb.Text = "IMDB"
                     pb_seriesDetailsSeason.ImageLocation = Nothing
                     pb_actor.ImageLocation = Nothing
                     lbl_actorName.Text = ""

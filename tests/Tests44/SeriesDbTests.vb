@@ -130,6 +130,7 @@ Public Class SeriesDbTests
         Assert.That(Directory.Exists(Path.Combine(Application.StartupPath, "data", "series", "80101")), Iz.False)
         Assert.That(getSerie("80101"), Iz.Null)
         Assert.That(WaitFor(Function() Not frm_main.panel_wait.Visible And frm_main.flp_leftSide.Controls.Count = 0), "the list is drawn without it")
+        Assert.That(frm_main.pb_seriesDetailsBanner.Image Is Nothing And frm_main.bt_serieImdb.Text = "IMDB", "its details are gone")
     End Sub
 
     ''' <summary>
