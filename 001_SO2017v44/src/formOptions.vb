@@ -11,10 +11,14 @@ Public Class formOptions
         lbl_theme.Text = readLineTextFile(langPath, 44)
         cb_theme.Items.Clear()
 
+        ' This is the length of the themes path prefix. Substring(fix) cuts it off and leaves only
+        ' the folder name. A Byte holds at most 255. Mono puts a "/" before the folder name.
+        Dim fix As Byte = CStr(Application.StartupPath & "\data\themes\").ToString.Length
+
         Dim subdirectoryEntries As String() = Directory.GetDirectories(Application.StartupPath & "\data\themes\")
         Dim subdirectory As String
         For Each subdirectory In subdirectoryEntries
-            cb_theme.Items.Add(Path.GetFileName(subdirectory))
+            cb_theme.Items.Add(subdirectory.Substring(fix).TrimStart("/"c))
         Next
         cb_theme.SelectedItem = readLineTextFile(fileConfig, 7)
 

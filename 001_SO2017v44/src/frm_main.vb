@@ -213,21 +213,9 @@ Public Class frm_main
     End Sub
 
     Private Sub bt_episodeImdb_Click(sender As Object, e As EventArgs) Handles bt_episodeImdb.Click
-        Dim ep As Episode = selectedEpisodeOfSerie(getSerie(selectedSerieId))
+        Dim ep As Episode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
         If Not IsNothing(ep) AndAlso ep.imdbId <> "" Then openLink("http://www.imdb.com/title/" & ep.imdbId)
     End Sub
-
-    ''' <summary>
-    ''' The episode shown in pnl_episodeDetails, found the way pnl_episodes_Click finds it.
-    ''' </summary>
-    Private Function selectedEpisodeOfSerie(serie As Serie) As Episode
-        If selectedSerieId <> "" And selectedSeason <> "" And selectedEpisode <> "" And Not IsNothing(serie) Then
-            For Each ep As Episode In serie.episodes
-                If ep.airedSeason = selectedSeason And ep.airedEpisodeNumber = selectedEpisode Then Return ep
-            Next
-        End If
-        Return Nothing
-    End Function
 
     Private Sub bt_openSeriePath_Click(sender As Object, e As EventArgs) Handles bt_openSeriePath.Click
         If selectedSerieId <> "" Then
@@ -269,7 +257,7 @@ Public Class frm_main
 
     Private Sub lbl_saveEpComments_Click(sender As Object, e As EventArgs) Handles lbl_saveEpComments.Click
         Dim thisSerie As Serie = getSerie(selectedSerieId)
-        Dim ep As Episode = selectedEpisodeOfSerie(thisSerie)
+        Dim ep As Episode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
         If Not IsNothing(ep) Then
             ep.comments = rtb_episodeComments.Text
             writeSerieToXml(thisSerie)

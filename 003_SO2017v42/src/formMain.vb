@@ -752,9 +752,10 @@ Public Class formMain
         ' lastUpdate must hold a yyyyMMddHH number. It is advanced before the hour checks below, so
         ' those checks run only on the first tick of each hour. The designer sets this timer to
         ' tick every two minutes.
-        If CLng(replaceDate(Now) & Format(Now, "HH")) > CLng(lastUpdate) Then
+        Dim thisHour As String = replaceDate(Now) & Format(Now, "HH")
+        If CLng(thisHour) > CLng(lastUpdate) Then
 
-            lastUpdate = replaceDate(Now) & Format(Now, "HH")
+            lastUpdate = thisHour
             If readLineTextFile(fileConfig, 44).Split(";")(0).ToLower = "True".ToLower And updating <> True Then
                 ' "%H" gives the hour 0–23 with no leading zero, so the stored hour must be
                 ' written as "3", not "03".

@@ -28,8 +28,6 @@ Module visuals
     Public Property tab_button_OnHoverColor As Color
     Public Property tab_button_textColor As Color
 
-    Private tempSeriesPanels As New List(Of Panel)
-
     ''' <summary>
     ''' Reads the config, language and theme paths and the theme colours, and colours formMain.
     ''' The theme file is data\themes\&lt;theme&gt;\theme.cfg (the theme name is line 7 of
@@ -276,10 +274,9 @@ Module visuals
             If e.Error IsNot Nothing Then
                 showError("999", e.Error)
             Else
-                tempSeriesPanels = CType(e.Result, List(Of Panel))
                 .flp_seriesList.SuspendLayout()
                 .flp_seriesList.Controls.Clear()
-                For Each seriesPanel As Panel In tempSeriesPanels
+                For Each seriesPanel As Panel In CType(e.Result, List(Of Panel))
                     If seriesPanel.Tag.ToString = selectedSerieId Then seriesPanel.BorderStyle = BorderStyle.Fixed3D
                     .flp_seriesList.Controls.Add(seriesPanel)
                 Next
@@ -356,15 +353,9 @@ Module visuals
         Dim flp As FlowLayoutPanel = formMain.flp_seasons
         flp.Controls.Clear()
         flp.Controls.Add(seasonButton("bt_goBack", readLineTextFile(langPath, 12)))
-        Dim lastSeason As String = "-1"
         For Each ep As Episode In serie.episodes
-            If ep.airedSeason <> lastSeason And ep.airedSeason <> "" Then
-                lastSeason = ep.airedSeason
-                Dim seasonShown As Boolean = False
-                For Each bt As Control In flp.Controls
-                    If bt.Name = "bt_season" & lastSeason Then seasonShown = True
-                Next
-                If Not seasonShown Then flp.Controls.Add(seasonButton("bt_season" & lastSeason, readLineTextFile(langPath, 98) & " " & lastSeason))
+            If ep.airedSeason <> "" AndAlso Not flp.Controls.ContainsKey("bt_season" & ep.airedSeason) Then
+                flp.Controls.Add(seasonButton("bt_season" & ep.airedSeason, readLineTextFile(langPath, 98) & " " & ep.airedSeason))
             End If
         Next
     End Sub
@@ -452,38 +443,35 @@ Module visuals
         Next
 
         Dim serie As Serie = getSerie(selectedSerieId)
-        For Each ep As Episode In serie.episodes
-            If ep.airedSeason = selectedSeason And ep.airedEpisodeNumber = selectedEpisode Then
-                If sender.Name = "cb_viewed" Then
-                    ep.viewed = sender.Checked.ToString.ToLower
-                    writeSerieToXml(serie)
-                    loadSeriesArray()
-                End If
-                With formMain
-                    .rtb_episodeDetails.Text = episodeText(ep) & vbNewLine & ep.episodeName & vbNewLine & vbNewLine _
-                        & readLineTextFile(langPath, 32) & ": " & ep.overview & vbNewLine & vbNewLine _
-                        & readLineTextFile(langPath, 34) & ": " & ep.guestStars & vbNewLine _
-                        & readLineTextFile(langPath, 35) & ": " & ep.directors & vbNewLine _
-                        & readLineTextFile(langPath, 36) & ": " & ep.writers & vbNewLine _
-                        & readLineTextFile(langPath, 31) & ": " & ep.siteRating & "/" & ep.siteRatingCount
-                    .rtb_episodeComments.Text = ep.comments
-                    .bt_episodeImdb.Text = "IMDB: " & ep.imdbId
-                    .bt_openEpisodePath.Text = readLineTextFile(langPath, 22) & ": " & ep.filePath
-                    .pb_episodeBanner.SizeMode = PictureBoxSizeMode.Zoom
-                    .pb_episodeBanner.Image = Nothing
-                    If ep.filename <> "" Then
-                        Try
-                            .pb_episodeBanner.Load(My.Settings.bannersUrl & ep.filename)
-                        Catch ex As Exception
-                            showError("999", "Couldn't load image: " & ep.filename)
-                        End Try
-                    End If
-                    .tab_main.SelectedIndex = 1
-                    If expanded = "true" Then .flp_rightSide.Show()
-                End With
-                Exit For
+        Dim ep As Episode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
+        If IsNothing(ep) Then Exit Sub
+        If sender.Name = "cb_viewed" Then
+            ep.viewed = sender.Checked.ToString.ToLower
+            writeSerieToXml(serie)
+            loadSeriesArray()
+        End If
+        With formMain
+            .rtb_episodeDetails.Text = episodeText(ep) & vbNewLine & ep.episodeName & vbNewLine & vbNewLine _
+                & readLineTextFile(langPath, 32) & ": " & ep.overview & vbNewLine & vbNewLine _
+                & readLineTextFile(langPath, 34) & ": " & ep.guestStars & vbNewLine _
+                & readLineTextFile(langPath, 35) & ": " & ep.directors & vbNewLine _
+                & readLineTextFile(langPath, 36) & ": " & ep.writers & vbNewLine _
+                & readLineTextFile(langPath, 31) & ": " & ep.siteRating & "/" & ep.siteRatingCount
+            .rtb_episodeComments.Text = ep.comments
+            .bt_episodeImdb.Text = "IMDB: " & ep.imdbId
+            .bt_openEpisodePath.Text = readLineTextFile(langPath, 22) & ": " & ep.filePath
+            .pb_episodeBanner.SizeMode = PictureBoxSizeMode.Zoom
+            .pb_episodeBanner.Image = Nothing
+            If ep.filename <> "" Then
+                Try
+                    .pb_episodeBanner.Load(My.Settings.bannersUrl & ep.filename)
+                Catch ex As Exception
+                    showError("999", "Couldn't load image: " & ep.filename)
+                End Try
             End If
-        Next
+            .tab_main.SelectedIndex = 1
+            If expanded = "true" Then .flp_rightSide.Show()
+        End With
     End Sub
 #End Region
 
