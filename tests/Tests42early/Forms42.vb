@@ -46,12 +46,74 @@ Public Module Forms42
         ShowMain()
     End Sub
 
+    ''' <summary>
+    ''' Saves three series, ids firstId to firstId + 2: Alpha, an archived Beta, and Gamma with its
+    ''' first season seen; no selection; formMain shown with all series and no name filter.
+    ''' </summary>
+    Public Sub ShowMainWithThreeSeries(firstId As Integer)
+        Dim archived As Serie = MakeSerie(CStr(firstId + 1), "Beta Archived")
+        archived.arquived = "true"
+        Dim allSeen As Serie = MakeSerie(CStr(firstId + 2), "Gamma Seen")
+        For Each ep In allSeen.episodes.Where(Function(x) x.airedSeason = "1")
+            ep.viewed = "true"
+        Next
+        ResetSeries(MakeSerie(CStr(firstId), "Alpha"), archived, allSeen)
+        selectedSerieId = "" : selectedSeason = "" : selectedEpisode = ""
+        ShowMain()
+        formMain.tb_filter.Text = ""
+        ShownTags(formMain.bt_allSeries)
+    End Sub
+
+    Public Sub SelectSerie(id As String)
+        Click(formMain.flp_seriesList.Controls.Cast(Of Control).First(Function(p) p.Tag.ToString = id))
+    End Sub
+
+    Public Function ListedIds() As String()
+        Return formMain.flp_seriesList.Controls.Cast(Of Control).Select(Function(c) c.Tag.ToString).ToArray
+    End Function
+
+    ''' <summary>
+    ''' Adds the first series that the search form finds for the name, from formMain's add button.
+    ''' </summary>
+    Public Sub AddFromSearch(name As String)
+        AnswerDialog(Sub() Click(formMain.button_addSerie),
+                     Sub(d)
+                         Dim search As form_addSeries = CType(d, form_addSeries)
+                         search.tb_searchSerie.Text = name
+                         search.bt_searchSerie.PerformClick()
+                         search.lb_searchResults.SelectedIndex = 0
+                         AnswerDialog(Sub() search.bt_addSerie.PerformClick(), Sub(message) message.Close())
+                         If search.Visible Then search.Close()
+                     End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Types RSS settings into the open RSS page of the selected series and saves them with
+    ''' lbl_SaveSerieRSS; the user must be told, and the series' config file must hold them.
+    ''' </summary>
+    Public Sub SaveRssSettingsOf(serieId As String)
+        formMain.tb_elementToMatch.Text = "title"
+        formMain.tb_keywordsRss.Text = "alpha;720p"
+        formMain.tb_notKeywordsRss.Text = "cam"
+        formMain.rtb_elementsAndCommands.Text = "[link;download>c:\dl]" & vbLf & "[title]"
+        formMain.tb_attributeToMatch.Text = "enclosure"
+        formMain.rtb_attributesAndCommands.Text = "[url;run>c:\run.exe]"
+        formMain.tb_rssNameSpace.Text = "torrent"
+        formMain.tb_rssNameSpaceLink.Text = "http://ns.example.org"
+        Dim shown As String = AnswerDialog(Sub() Click(formMain.lbl_SaveSerieRSS), Sub(d) d.Close())
+        Assert.That(shown, Does.Contain(readLineTextFile(langPath, 67)), "the user is told that it is saved")
+
+        Dim serieConfigFile As String = getSerieConfig(serieId).serieConfigFile
+        Assert.That({3, 4, 5, 6, 8, 9, 10, 11}.Select(Function(n) readLineTextFile(serieConfigFile, n)), Iz.EqualTo(
+            {"title", "alpha;720p", "cam", "[link;download>c:\dl][title]", "enclosure", "[url;run>c:\run.exe]", "torrent", "http://ns.example.org"}))
+    End Sub
+
     ''' <summary>Clicks a filter button and waits until the drawing worker has put the list.</summary>
     Public Function ShownTags(filterButton As Control) As String()
         WaitFor(Function() Not bWorker_drawSeriesList.IsBusy)
         Click(filterButton)
         Assert.That(WaitFor(Function() Not formMain.panel_wait.Visible), "the list is drawn")
-        Return formMain.flp_seriesList.Controls.Cast(Of Control).Select(Function(c) c.Tag.ToString).ToArray
+        Return ListedIds()
     End Function
 
     ''' <summary>

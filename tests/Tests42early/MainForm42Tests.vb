@@ -10,26 +10,12 @@ Public Class MainForm42Tests
     <SetUp>
     Public Sub ThreeSeries()
         savedConfig = File.ReadAllText(configFile)
-        Dim archived As Serie = MakeSerie("7202", "Beta Archived")
-        archived.arquived = "true"
-        Dim allSeen As Serie = MakeSerie("7203", "Gamma Seen")
-        For Each ep In allSeen.episodes.Where(Function(x) x.airedSeason = "1")
-            ep.viewed = "true"
-        Next
-        ResetSeries(MakeSerie("7201", "Alpha"), archived, allSeen)
-        selectedSerieId = "" : selectedSeason = "" : selectedEpisode = ""
-        ShowMain()
-        formMain.tb_filter.Text = ""
-        ShownTags(formMain.bt_allSeries)
+        ShowMainWithThreeSeries(7201)
     End Sub
 
     <TearDown>
     Public Sub PutConfigBack()
         File.WriteAllText(configFile, savedConfig)
-    End Sub
-
-    Private Sub SelectSerie(id As String)
-        Click(formMain.flp_seriesList.Controls.Cast(Of Control).First(Function(p) p.Tag.ToString = id))
     End Sub
 
     <Test>
@@ -127,20 +113,7 @@ Public Class MainForm42Tests
     Public Sub SeriesRssSettingsAreSavedAndShownAgain()
         SelectSerie("7201")
         formMain.tab_seriesExpanded.SelectedIndex = 3
-        formMain.tb_elementToMatch.Text = "title"
-        formMain.tb_keywordsRss.Text = "alpha;720p"
-        formMain.tb_notKeywordsRss.Text = "cam"
-        formMain.rtb_elementsAndCommands.Text = "[link;download>c:\dl]" & vbLf & "[title]"
-        formMain.tb_attributeToMatch.Text = "enclosure"
-        formMain.rtb_attributesAndCommands.Text = "[url;run>c:\run.exe]"
-        formMain.tb_rssNameSpace.Text = "torrent"
-        formMain.tb_rssNameSpaceLink.Text = "http://ns.example.org"
-        Dim shown As String = AnswerDialog(Sub() Click(formMain.lbl_SaveSerieRSS), Sub(d) d.Close())
-        Assert.That(shown, Does.Contain(readLineTextFile(langPath, 67)), "the user is told that it is saved")
-
-        Dim serieConfigFile As String = getSerieConfig("7201").serieConfigFile
-        Assert.That({3, 4, 5, 6, 8, 9, 10, 11}.Select(Function(n) readLineTextFile(serieConfigFile, n)), Iz.EqualTo(
-            {"title", "alpha;720p", "cam", "[link;download>c:\dl][title]", "enclosure", "[url;run>c:\run.exe]", "torrent", "http://ns.example.org"}))
+        SaveRssSettingsOf("7201")
 
         formMain.tab_seriesExpanded.SelectedIndex = 0
         formMain.tb_keywordsRss.Text = ""

@@ -12,21 +12,9 @@ Public Class SeriesDb42Tests
         Assert.That(WaitFor(Function() Not bWorker_updateDatabase.IsBusy And Not bWorker_drawSeriesList.IsBusy), "the program is free")
     End Sub
 
-    Private Shared Function ListedIds() As String()
-        Return formMain.flp_seriesList.Controls.Cast(Of Control).Select(Function(c) c.Tag.ToString).ToArray
-    End Function
-
     <Test>
     Public Sub AddUpdateAndRemoveFromTheMainWindow()
-        AnswerDialog(Sub() Click(formMain.button_addSerie),
-                     Sub(d)
-                         Dim search As form_addSeries = CType(d, form_addSeries)
-                         search.tb_searchSerie.Text = "orchard"
-                         search.bt_searchSerie.PerformClick()
-                         search.lb_searchResults.SelectedIndex = 0
-                         AnswerDialog(Sub() search.bt_addSerie.PerformClick(), Sub(message) message.Close())
-                         If search.Visible Then search.Close()
-                     End Sub)
+        AddFromSearch("orchard")
         Assert.That(File.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102.xml")))
         Assert.That(WaitFor(Function() ListedIds.SequenceEqual({"80102"}) And Not formMain.panel_wait.Visible), "the added series is listed")
 

@@ -22,7 +22,7 @@ Public Class Later42Tests
 
     Private Sub ShowSerie(serie As String)
         ShownTags(formMain.bt_allSeries)
-        Click(formMain.flp_seriesList.Controls.Cast(Of Control).First(Function(p) p.Tag.ToString = serie))
+        SelectSerie(serie)
     End Sub
 
     ''' <summary>

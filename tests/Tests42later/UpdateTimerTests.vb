@@ -20,10 +20,6 @@ Public Class UpdateTimerTests
         File.WriteAllText(configFile, savedConfig)
     End Sub
 
-    Private Shared Function ListedIds() As String()
-        Return formMain.flp_seriesList.Controls.Cast(Of Control).Select(Function(c) c.Tag.ToString).ToArray
-    End Function
-
     ''' <summary>The series, saved with its first episode renamed here and its last update overridden.</summary>
     Private Shared Function EditHere(id As String) As String
         loadSeriesArray()
@@ -42,15 +38,7 @@ Public Class UpdateTimerTests
 
     <Test>
     Public Sub AddUpdateAndRemoveFromTheMainWindow()
-        AnswerDialog(Sub() Click(formMain.button_addSerie),
-                     Sub(d)
-                         Dim search As form_addSeries = CType(d, form_addSeries)
-                         search.tb_searchSerie.Text = "orchard"
-                         search.bt_searchSerie.PerformClick()
-                         search.lb_searchResults.SelectedIndex = 0
-                         AnswerDialog(Sub() search.bt_addSerie.PerformClick(), Sub(message) message.Close())
-                         If search.Visible Then search.Close()
-                     End Sub)
+        AddFromSearch("orchard")
         Assert.That(File.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102.xml")))
         Assert.That(WaitFor(Function() ListedIds.SequenceEqual({"80102"}) And Not formMain.panel_wait.Visible), "the added series is listed")
 
