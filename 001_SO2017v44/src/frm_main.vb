@@ -26,10 +26,10 @@ Public Class frm_main
         bWorker_drawSeriesList.RunWorkerAsync()
 
         'get series rss
-        tmr_rssGetFeed.Interval = 60000 * CInt(readLineTextFile(fileConfig, 30))
+        If readLineTextFile(fileConfig, 30) <> "" Then tmr_rssGetFeed.Interval = 60000 * CInt(readLineTextFile(fileConfig, 30))
         tmr_rssGetFeed.Enabled = readLineTextFile(fileConfig, 27)
         'get news rss
-        tmr_rssGetFeedNews.Interval = 60000 * CInt(readLineTextFile(fileConfig, 33))
+        If readLineTextFile(fileConfig, 33) <> "" Then tmr_rssGetFeedNews.Interval = 60000 * CInt(readLineTextFile(fileConfig, 33))
         tmr_rssGetFeedNews.Enabled = readLineTextFile(fileConfig, 31)
         'see if images changed automatically
         tmr_changeImages.Enabled = readLineTextFile(fileConfig, 48)
@@ -376,9 +376,10 @@ Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Reads the news feed and shows its matching items as a page in the RSS view.
+    ''' Reads the news feed and puts its matching items as a page in the RSS view, which is brought
+    ''' to the front when show is True.
     ''' </summary>
-    Private Sub showRssNews()
+    Private Sub showRssNews(Optional show As Boolean = True)
         ' Made on first use, on the window's thread, as the page control wants a single-threaded
         ' apartment; the workers that reach frm_main from their own thread build a hidden copy of
         ' the window, which so goes without it.
@@ -388,7 +389,7 @@ Public Class frm_main
             wb_rssNews.BringToFront()
         End If
         wb_rssNews.DocumentText = checkRSSFeedNews().ToString
-        showWindow("rss")
+        If show Then showWindow("rss")
     End Sub
 
     Private Sub bt_bottom_soNews_Click(sender As Object, e As EventArgs) Handles bt_bottom_soNews.Click
@@ -412,7 +413,7 @@ Public Class frm_main
     End Sub
 
     Private Sub tmr_rssGetFeedNews_Tick(sender As Object, e As EventArgs) Handles tmr_rssGetFeedNews.Tick
-        showRssNews()
+        showRssNews(readLineTextFile(fileConfig, 34).ToLower = "true")
     End Sub
 
     Private Sub tmr_rssGetSO_Tick(sender As Object, e As EventArgs) Handles tmr_rssGetSO.Tick

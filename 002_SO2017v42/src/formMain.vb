@@ -32,9 +32,9 @@ Public Class formMain
         bWorker_drawSeriesList.RunWorkerAsync()
 
         'Sets the config for the rss feed
-        Me.tmr_rssGetFeed.Interval = CInt(readLineTextFile(fileConfig, 30)) * 60000
+        If Not readLineTextFile(fileConfig, 30) = "" Then Me.tmr_rssGetFeed.Interval = CInt(readLineTextFile(fileConfig, 30)) * 60000
         Me.tmr_rssGetFeed.Enabled = CBool(readLineTextFile(fileConfig, 27))
-        Me.tmr_rssGetFeedNews.Interval = CInt(readLineTextFile(fileConfig, 33)) * 60000
+        If Not readLineTextFile(fileConfig, 33) = "" Then Me.tmr_rssGetFeedNews.Interval = CInt(readLineTextFile(fileConfig, 33)) * 60000
         Me.tmr_rssGetFeedNews.Enabled = CBool(readLineTextFile(fileConfig, 31))
 
     End Sub

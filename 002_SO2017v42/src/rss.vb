@@ -55,6 +55,7 @@ Module rss
                         Dim getElementNode As XmlNode = rssNode.SelectSingleNode(keyword.elementToMatch)
                         If Not IsNothing(getElementNode) And keyword.RssKeywords <> "" Then
                             If verifyIdentifier(getElementNode.InnerText.ToLower.Replace(" ", ""), keyword.RssKeywords, keyword.RssNotKeywords) Then
+                                Dim playSoundNotiBefore As Boolean = playSoundNoti
                                 If keyword.showRssNotification = True Then
                                     playSoundNoti = True
                                 End If
@@ -148,7 +149,7 @@ Module rss
                                 For Each item As rssItem In rssItemsList
                                     If item.elementToMatchValue = rssItemElement.elementToMatchValue Then
                                         alreadyExist = True
-                                        playSoundNoti = False
+                                        playSoundNoti = playSoundNotiBefore
                                     End If
                                 Next
                                 If alreadyExist = False Then

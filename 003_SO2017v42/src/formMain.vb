@@ -57,13 +57,13 @@ Public Class formMain
         End If
 
         'get series rss
-        tmr_rssGetFeed.Interval = (60000 * CInt(fileCommand.readLineTextFile(fileConfig, 30)))
+        If fileCommand.readLineTextFile(fileConfig, 30) <> "" Then tmr_rssGetFeed.Interval = (60000 * CInt(fileCommand.readLineTextFile(fileConfig, 30)))
         ' The config text is converted to Boolean, so the line must read "True" or "False" (any
         ' case). Any other text throws.
         tmr_rssGetFeed.Enabled = fileCommand.readLineTextFile(fileConfig, 27)
 
         'get news rss
-        tmr_rssGetFeedNews.Interval = (60000 * CInt(fileCommand.readLineTextFile(fileConfig, 33)))
+        If fileCommand.readLineTextFile(fileConfig, 33) <> "" Then tmr_rssGetFeedNews.Interval = (60000 * CInt(fileCommand.readLineTextFile(fileConfig, 33)))
         tmr_rssGetFeedNews.Enabled = fileCommand.readLineTextFile(fileConfig, 31)
 
         'see if images changed automatically

@@ -59,7 +59,7 @@ Public Class Options42Tests
     End Sub
 
     <Test>
-    Public Sub AnEmptyUpdateTimeLeavesTheRunningTimerAlone()
+    Public Sub AnEmptyUpdateTimeLeavesTheRunningTimerAloneAndTheNextStartToo()
         writeLineTextFile(fileConfig, 27, "true")
         writeLineTextFile(fileConfig, 30, "5")
         formMain.tmr_rssGetFeed.Interval = 5 * 60000
@@ -69,5 +69,11 @@ Public Class Options42Tests
                   End Sub)
         Assert.That(readLineTextFile(fileConfig, 30), Iz.EqualTo(""))
         Assert.That(formMain.tmr_rssGetFeed.Interval, Iz.EqualTo(5 * 60000))
+
+        writeLineTextFile(fileConfig, 31, "true")
+        writeLineTextFile(fileConfig, 33, "")
+        RestartMain()
+        Assert.That(formMain.tmr_rssGetFeedNews.Enabled, "the start goes on to the news timer")
+        Assert.That(formMain.tmr_rssGetFeed.Interval = 300000 And formMain.tmr_rssGetFeedNews.Interval = 300000, "the designer's five minutes")
     End Sub
 End Class

@@ -43,6 +43,21 @@ Public Class Rss42Tests
     End Sub
 
     <Test>
+    Public Sub ANewMatchBeforeAKnownOneIsShown()
+        ResetSeries(MakeSerie("7422", "Harbor Lights"))
+        File.WriteAllLines(getSerieConfig("7422").serieConfigFile, {"true", "true", "title", "harbor;lights;1080p", "origins", "", "false", "", "", "", ""})
+        Click(formMain.lbl_checkRssNow)
+        formSeriesUpdated.Hide()
+        formSeriesUpdated.lb_seriesUpdated.Items.Clear()
+        writeLineTextFile(getSerieConfig("7422").serieConfigFile, 4, "harbor;lights")
+
+        Click(formMain.lbl_checkRssNow)
+
+        Assert.That(formSeriesUpdated.Visible, "the notification window is shown")
+        Assert.That(formSeriesUpdated.lb_seriesUpdated.Items.Cast(Of String), Iz.EqualTo({"Harbor Lights S02E05 720p " & readLineTextFile(langPath, 63)}))
+    End Sub
+
+    <Test>
     Public Sub CheckNewsNowReadsTheConfiguredElementsOfEachItemInOrder()
         writeLineTextFile(configFile, 34, "true")
         writeLineTextFile(configFile, 35, "rss/channel/item")

@@ -92,6 +92,19 @@ Public Class MainFormTests
     End Sub
 
     <Test>
+    Public Sub AStartAfterEmptyMinutesLinesKeepsTheTimersOwnIntervals()
+        Dim cfg As String = Path.Combine(Application.StartupPath, "data", "SO2017.cfg")
+        writeLineTextFile(cfg, 30, "")
+        writeLineTextFile(cfg, 31, "true")
+        writeLineTextFile(cfg, 33, "")
+        frm_main.Close()
+        frm_main.Show()
+        WaitDrawn()
+        Assert.That(frm_main.tmr_rssGetFeedNews.Enabled, "the start goes on to the news timer")
+        Assert.That(frm_main.tmr_rssGetFeed.Interval = 300000 And frm_main.tmr_rssGetFeedNews.Interval = 300000, "the designer's five minutes")
+    End Sub
+
+    <Test>
     Public Sub EpisodesLinkOpensTheSeasonOfTheNextEpisodeToSeeAndARowShowsItsEpisode()
         Click(SeriesPanel("7101").Controls("lb_episodes"))
         WaitDrawn()

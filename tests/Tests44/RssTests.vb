@@ -65,6 +65,20 @@ Public Class RssTests
     End Sub
 
     <Test>
+    Public Sub AFollowedSeriesNotSetYetLeavesTheOthersMatchesListed()
+        ResetSeries(MakeSerie("7401", "Harbor Lights"), MakeSerie("7402", "Copper Valley"))
+        SetSerieRss("7401", "true", "false", "title", "harbor;lights;1080p", "", "", "false", "", "", "", "")
+        selectedSerieId = "7402"
+        Using config As New frm_serieConfig
+            config.ckb_followRss.Checked = True
+        End Using
+
+        frm_main.bt_topMenu_rss.PerformClick()
+
+        Assert.That(rssItemsList.Select(Function(i) i.elementToMatchValue), Iz.EqualTo({"Harbor Lights S02E05 1080p"}))
+    End Sub
+
+    <Test>
     Public Sub AFeedThatCannotBeReadIsLoggedAndShowsNothing()
         ResetSeries(MakeSerie("7401", "Harbor Lights"))
         SetSerieRss("7401", "true", "true", "title", "harbor;lights", "", "[link]", "false", "", "", "", "")
@@ -96,6 +110,18 @@ Public Class RssTests
         Next
         Assert.That(page, Does.Contain("<p>dc:creator: Rui Costa</p>"))
         Assert.That(page, Does.Contain("width=""0"" height=""0""").And.Not.Contains("width=""1"""), "a tracking pixel is hidden")
+    End Sub
+
+    <Test>
+    Public Sub NewsTimerChecksTheFeedAndShowsTheViewOnlyWithNotificationOn()
+        Dim tick As Reflection.MethodInfo = GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        writeLineTextFile(configFile, 34, "false")
+        tick.Invoke(frm_main.tmr_rssGetFeedNews, {EventArgs.Empty})
+        Assert.That(rssNewsItemsList.Count = 3 And Not frm_main.pnl_rss.Visible, "checked, with the view left hidden")
+
+        writeLineTextFile(configFile, 34, "true")
+        tick.Invoke(frm_main.tmr_rssGetFeedNews, {EventArgs.Empty})
+        Assert.That(frm_main.pnl_rss.Visible, "the RSS view is shown")
     End Sub
 
     <Test>

@@ -107,7 +107,7 @@ Module fileCommand
 
     ''' <summary>
     ''' The RSS settings of the series, from data\series\id\config.cfg. A missing file is made with
-    ''' RSS off and every other line empty.
+    ''' RSS off, "title" as the element to match and every other line empty.
     ''' </summary>
     Public Function getSerieConfig(serieId As String) As serieConfig
         Dim config As New serieConfig
@@ -116,6 +116,7 @@ Module fileCommand
             IO.Directory.CreateDirectory(seriesFolder & serieId & "\")
             writeLineTextFile(config.serieConfigFile, 1, "false")
             writeLineTextFile(config.serieConfigFile, 2, "false")
+            writeLineTextFile(config.serieConfigFile, 3, "title")
             writeLineTextFile(config.serieConfigFile, 7, "false")
             writeLineTextFile(config.serieConfigFile, 11, "")
         End If
