@@ -65,7 +65,12 @@ Public Class UpdateTimerTests
     Public Sub TimerUpdatesOnceAtTheConfiguredHour()
         addSerie("80102")
         Dim fetched As String = EditHere("80102")
-        Dim tick As Action = Sub() formMain.GetType.GetMethod("tmr_updateSeries_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(formMain, {formMain.tmr_updateSeries, EventArgs.Empty})
+        ' In the midnight hour each tick of a new hour also redraws the list: the ticks here come
+        ' closer than the timer's, so each waits for the last drawing.
+        Dim tick As Action = Sub()
+                                 WaitFor(Function() Not bWorker_drawSeriesList.IsBusy)
+                                 formMain.GetType.GetMethod("tmr_updateSeries_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(formMain, {formMain.tmr_updateSeries, EventArgs.Empty})
+                             End Sub
         Dim thisHour As String = Format(Now, "%H")
 
         writeLineTextFile(fileConfig, 44, "true;" & (CInt(thisHour) + 1) Mod 24)
