@@ -108,6 +108,25 @@ Public Module Forms42
             {"title", "alpha;720p", "cam", "[link;download>c:\dl][title]", "enclosure", "[url;run>c:\run.exe]", "torrent", "http://ns.example.org"}))
     End Sub
 
+    ''' <summary>
+    ''' Saves the series with its first episode renamed here and its last update overridden, so that
+    ''' the next update fetches it again; returns the fetched name.
+    ''' </summary>
+    Public Function EditHere(id As String) As String
+        loadSeriesArray()
+        Dim serie As Serie = getSerie(id)
+        Dim fetched As String = serie.episodes(0).episodeName
+        serie.episodes(0).episodeName = "Edited here"
+        serie.lastUpdated = "1"
+        writeSerieToXml(serie)
+        loadSeriesArray()
+        Return fetched
+    End Function
+
+    Public Function WaitForUpdate() As Boolean
+        Return WaitFor(Function() Not bWorker_updateDatabase.IsBusy And Not bWorker_drawSeriesList.IsBusy And Not formMain.panel_wait.Visible, 60)
+    End Function
+
     ''' <summary>Clicks a filter button and waits until the drawing worker has put the list.</summary>
     Public Function ShownTags(filterButton As Control) As String()
         WaitFor(Function() Not bWorker_drawSeriesList.IsBusy)

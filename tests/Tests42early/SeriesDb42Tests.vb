@@ -1,7 +1,7 @@
 ''' <summary>
-''' 4.2 early jobs 2, 3 and 4 (add, remove and update a series from formMain's buttons, the token kept
-''' fresh by tmr_refreshToken), against the series database stand-in. (4.2 later has its own formMain:
-''' tests/Tests42later/UpdateTimerTests.vb.)
+''' 4.2 jobs 2, 3 and 4 (add, remove and update a series from formMain's buttons, the token kept
+''' fresh by tmr_refreshToken), against the series database stand-in; linked into Tests42later, as
+''' 002 and 003 have their own formMain.
 ''' </summary>
 <TestFixture>
 Public Class SeriesDb42Tests
@@ -18,15 +18,9 @@ Public Class SeriesDb42Tests
         Assert.That(File.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102.xml")))
         Assert.That(WaitFor(Function() ListedIds.SequenceEqual({"80102"}) And Not formMain.panel_wait.Visible), "the added series is listed")
 
-        ' Edited here and its last update overridden, the update fetches it again.
-        Dim serie As Serie = getSerie("80102")
-        Dim fetched As String = serie.episodes(0).episodeName
-        serie.episodes(0).episodeName = "Edited here"
-        serie.lastUpdated = "1"
-        writeSerieToXml(serie)
-        loadSeriesArray()
+        Dim fetched As String = EditHere("80102")
         Click(formMain.bt_updateDb)
-        Assert.That(WaitFor(Function() Not bWorker_updateDatabase.IsBusy And Not bWorker_drawSeriesList.IsBusy And Not formMain.panel_wait.Visible, 60), "the update ends")
+        Assert.That(WaitForUpdate(), "the update ends")
         loadSeriesArray()
         Assert.That(getSerie("80102").episodes(0).episodeName, Iz.EqualTo(fetched))
 

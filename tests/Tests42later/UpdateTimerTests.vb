@@ -1,6 +1,6 @@
 ''' <summary>
-''' 4.2 later jobs 2, 3 and 4 (add, remove and update a series from formMain's buttons) and 16 (the
-''' series update by timer at the hour of config line 44), against the series database stand-in.
+''' 4.2 later job 16 (the series update by timer at the hour of config line 44), against the series
+''' database stand-in; jobs 2, 3 and 4 are in the linked SeriesDb42Tests.
 ''' </summary>
 <TestFixture>
 Public Class UpdateTimerTests
@@ -18,43 +18,6 @@ Public Class UpdateTimerTests
     <TearDown>
     Public Sub PutConfigBack()
         File.WriteAllText(configFile, savedConfig)
-    End Sub
-
-    ''' <summary>The series, saved with its first episode renamed here and its last update overridden.</summary>
-    Private Shared Function EditHere(id As String) As String
-        loadSeriesArray()
-        Dim serie As Serie = getSerie(id)
-        Dim fetched As String = serie.episodes(0).episodeName
-        serie.episodes(0).episodeName = "Edited here"
-        serie.lastUpdated = "1"
-        writeSerieToXml(serie)
-        loadSeriesArray()
-        Return fetched
-    End Function
-
-    Private Shared Function WaitForUpdate() As Boolean
-        Return WaitFor(Function() Not bWorker_updateDatabase.IsBusy And Not bWorker_drawSeriesList.IsBusy And Not formMain.panel_wait.Visible, 60)
-    End Function
-
-    <Test>
-    Public Sub AddUpdateAndRemoveFromTheMainWindow()
-        AddFromSearch("orchard")
-        Assert.That(File.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102.xml")))
-        Assert.That(WaitFor(Function() ListedIds.SequenceEqual({"80102"}) And Not formMain.panel_wait.Visible), "the added series is listed")
-
-        Dim fetched As String = EditHere("80102")
-        Click(formMain.bt_updateDb)
-        Assert.That(WaitForUpdate(), "the update ends")
-        loadSeriesArray()
-        Assert.That(getSerie("80102").episodes(0).episodeName, Iz.EqualTo(fetched))
-
-        Click(formMain.flp_seriesList.Controls(0))
-        AnswerDialog(Sub() Click(formMain.button_removeSerie),
-                     Sub(message) AllControls(message).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
-        Assert.That(File.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102.xml")), Iz.False)
-        Assert.That(Directory.Exists(Path.Combine(Application.StartupPath, "data", "series", "80102")), Iz.False)
-        Assert.That(getSerie("80102"), Iz.Null)
-        Assert.That(WaitFor(Function() ListedIds.Length = 0 And Not formMain.panel_wait.Visible), "the list is drawn without it")
     End Sub
 
     ''' <summary>
