@@ -49,6 +49,15 @@ Module fileCommand
     End Sub
 
     ''' <summary>
+    ''' True when text is a whole number of minutes that a timer can take: 1 to 35791, as the
+    ''' interval in milliseconds must fit an Integer.
+    ''' </summary>
+    Public Function validMinutes(text As String) As Boolean
+        Dim minutes As Integer
+        Return Integer.TryParse(text, minutes) AndAlso minutes > 0 AndAlso minutes <= Integer.MaxValue \ 60000
+    End Function
+
+    ''' <summary>
     ''' Fills seriesList from every data\series\*.xml. A file that can't be read is logged and
     ''' left out.
     ''' </summary>
