@@ -127,7 +127,7 @@ Module api_theMovieDb
         Dim query As String = My.Settings.movieDbUrl & "/genre/tv/list" &
                               "?api_key=" & api_theMovieDb_key &
                               "&language=en-US"
-        Dim client As WebClient = New WebClient()
+        Using client As WebClient = New WebClient()
         Try
             client.Headers("content-type") = "application/json"
 
@@ -149,12 +149,11 @@ Module api_theMovieDb
                     Not IsNothing(tmp_genre.name) Then ListOfGenres.Add(tmp_genre)
             Next
 
-            client.Dispose()
-
         Catch ex As Exception
             ListOfGenres = Nothing
             showError("In getTvGenres", ex)
         End Try
+        End Using
 
         Return ListOfGenres
 
@@ -185,7 +184,7 @@ Module api_theMovieDb
 
                 Dim query As String = mainURLquery & pages.ToString
 
-                Dim client As WebClient = New WebClient()
+                Using client As WebClient = New WebClient()
                 Try
                     client.Headers("content-type") = "application/json"
 
@@ -221,8 +220,6 @@ Module api_theMovieDb
 
                     Next
 
-                    client.Dispose()
-
                     'move to next page
                     pages += 1
 
@@ -234,11 +231,12 @@ Module api_theMovieDb
 
                 Catch ex As Exception
                     ' Any failed page ends the loop and drops everything gathered so far.
-                    temp_discoverSeries = Nothing
+                    temp_discoverSeries.Clear()
                     showError("In discoverSeries - URL:" & mainURLquery.Replace(api_theMovieDb_key, "***"), ex)
                     discoverSeries = Nothing
                     runCont = False
                 End Try
+                End Using
             Else
                 runCont = False
             End If
@@ -255,10 +253,10 @@ Module api_theMovieDb
         End If
 
         'send the size of the collection for the background worker work to report progress
-        frm_main.prg_wait.Value = 0
         ' Must be True before the first ReportProgress call, which otherwise throws
         ' InvalidOperationException.
         bWorker_drawDiscoverSeries.WorkerReportsProgress = True
+        bWorker_drawDiscoverSeries.ReportProgress(0)
 
         Dim count As Integer = 0
 
@@ -306,14 +304,15 @@ Module api_theMovieDb
                     pb_banner.Name = "discoverTv_pb_seriesBanner"
 
                     Try
+                        If serie.banner = "" Then Throw New FileNotFoundException(readLineTextFile(langPath, 8))
                         pb_banner.ImageLocation = My.Settings.movieDbImagesUrl & serie.banner
                         Thread.Sleep(100)
                     Catch errorImage As Exception
 
-                        ' Fallback poster loaded from the application folder when the poster
-                        ' location cannot be set.
+                        ' Fallback poster loaded from the application folder when the show has no
+                        ' poster or its location cannot be set.
                         Dim fs As New FileStream(Application.StartupPath & "\data\themes\Error2.jpg", FileMode.Open, FileAccess.Read)
-                        pb_banner.Image = Drawing.Image.FromStream(fs)
+                        pb_banner.Image = New Bitmap(Drawing.Image.FromStream(fs))
                         fs.Close()
 
                     End Try
@@ -333,7 +332,7 @@ Module api_theMovieDb
 
                         ' If the rating icon cannot be read, the card is shown without it.
                         Dim fs As New FileStream(themeImages & "13.png", FileMode.Open, FileAccess.Read)
-                        pb_voteImage.Image = Drawing.Image.FromStream(fs)
+                        pb_voteImage.Image = New Bitmap(Drawing.Image.FromStream(fs))
                         fs.Close()
                     Catch ex As Exception
 
@@ -429,6 +428,9 @@ Module api_theMovieDb
     Private Sub bWorker_drawDiscoverSeriesWorkCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) _
         Handles bWorker_drawDiscoverSeries.RunWorkerCompleted
 
+        For Each old As Control In frm_main.flp_discoverMiddle.Controls.Cast(Of Control).Except(discoverSeriesPanels).ToList
+            old.Dispose()
+        Next
         frm_main.flp_discoverMiddle.Controls.Clear()
 
         If discoverSeriesPanels.Count > 0 Then
@@ -466,7 +468,7 @@ Module api_theMovieDb
         Dim query As String = My.Settings.movieDbUrl & "/tv/" & serieId & "/videos" &
                               "?api_key=" & api_theMovieDb_key &
                               "&language=en-US"
-        Dim client As WebClient = New WebClient()
+        Using client As WebClient = New WebClient()
         Try
             client.Headers("content-type") = "application/json"
 
@@ -498,12 +500,11 @@ Module api_theMovieDb
 
             Next
 
-            client.Dispose()
-
         Catch ex As Exception
             tm_listOfTrailers = Nothing
             showError("Error In temp trailers", ex)
         End Try
+        End Using
 
         If Not IsNothing(tm_listOfTrailers) Then
 

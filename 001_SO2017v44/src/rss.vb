@@ -55,7 +55,7 @@ Module rss
                 If System.IO.File.Exists(Application.StartupPath & "\data\tempRSS.xml") Then
                     My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\data\tempRSS.xml")
                 End If
-                Dim client As New WebClient
+                Using client As New WebClient
                 client.Headers.Add("User-Agent: Other")
                 client.DownloadFile(readLineTextFile(fileConfig, 28), Application.StartupPath & "\data\tempRSS.xml")
                 Dim xmlfile As New XmlDocument
@@ -74,7 +74,7 @@ Module rss
                         Dim elementToMatch As XmlNode = node.SelectSingleNode(s.elementToMatch)
                         If IsNothing(elementToMatch) = False And s.RssKeywords <> "" Then
 
-                            If verifyIdentifier(elementToMatch.InnerText.ToLower.Replace(" ", ""), s.RssKeywords, s.RssNotKeywords) Then
+                            If verifyIdentifier(elementToMatch.InnerText.ToLower.Replace(" ", ""), s.RssKeywords.Replace(" ", ""), s.RssNotKeywords.Replace(" ", "")) Then
                                 If s.showRssNotification = True Then notifyRss = True
 
                                 Dim rssitem As New rssItem
@@ -109,9 +109,9 @@ Module rss
                                         'dowload file needs commands
                                         If IsNothing(ess.commandDownload) = False And ess.commandDownload <> "" Then
                                             Try
-                                                Dim cliente As New WebClient
+                                                Using cliente As New WebClient
                                                 cliente.DownloadFile(element.InnerText, ess.commandDownload)
-                                                cliente.Dispose()
+                                                End Using
                                             Catch ex As Exception
                                                 showError("Failed download file in Rss", ex)
                                             End Try
@@ -122,7 +122,7 @@ Module rss
                                         If IsNothing(ess.commandRun) = False And ess.commandRun <> "" Then
                                             Try
                                                 If ess.commandRun = "$value" Then
-                                                    System.Diagnostics.Process.Start(element.InnerText)
+                                                    If {"http", "https", "magnet"}.Contains(New Uri(element.InnerText).Scheme) Then System.Diagnostics.Process.Start(element.InnerText) Else Throw New UriFormatException(element.InnerText)
                                                 Else
                                                     System.Diagnostics.Process.Start(ess.commandRun)
                                                 End If
@@ -163,9 +163,9 @@ Module rss
                                                     'dowload file needs commands
                                                     If IsNothing(ess.commandDownload) = False And ess.commandDownload <> "" Then
                                                         Try
-                                                            Dim cliente As New WebClient
+                                                            Using cliente As New WebClient
                                                             cliente.DownloadFile(elem.Value.ToString, ess.commandDownload)
-                                                            cliente.Dispose()
+                                                            End Using
                                                         Catch ex As Exception
                                                             showError("Failed download file in Rss attri", ex)
                                                         End Try
@@ -175,7 +175,7 @@ Module rss
                                                     If IsNothing(ess.commandRun) = False And ess.commandRun <> "" Then
                                                         Try
                                                             If ess.commandRun = "$value" Then
-                                                                System.Diagnostics.Process.Start(elem.Value.ToString)
+                                                                If {"http", "https", "magnet"}.Contains(New Uri(elem.Value).Scheme) Then System.Diagnostics.Process.Start(elem.Value) Else Throw New UriFormatException(elem.Value)
                                                             Else
                                                                 System.Diagnostics.Process.Start(ess.commandRun)
                                                             End If
@@ -196,7 +196,7 @@ Module rss
                     Next
 
                 Next
-                client.Dispose()
+                End Using
             Catch ex As Exception
                 showError("Failed to connect to RSS feed", ex)
             End Try
@@ -241,7 +241,7 @@ Module rss
                 If System.IO.File.Exists(Application.StartupPath & "\data\tempNewsRSS.xml") Then
                     My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\data\tempNewsRSS.xml")
                 End If
-                Dim client As New WebClient
+                Using client As New WebClient
                 client.DownloadFile(readLineTextFile(fileConfig, 32), Application.StartupPath & "\data\tempNewsRSS.xml")
                 Dim xmlfile As New XmlDocument
                 xmlfile.Load(Application.StartupPath & "\data\tempNewsRSS.xml")
@@ -286,7 +286,7 @@ Module rss
                     Next
 
                 Next
-                client.Dispose()
+                End Using
             Catch ex As Exception
                 showError("Failed get News Feed: ", ex)
             End Try
@@ -332,7 +332,7 @@ Module rss
             If System.IO.File.Exists(Application.StartupPath & "\data\tempSONewsRSS.xml") Then
                 My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\data\tempSONewsRSS.xml")
             End If
-            Dim client As New WebClient
+            Using client As New WebClient
             client.DownloadFile(My.Settings.soNewsFeedUrl, Application.StartupPath & "\data\tempSONewsRSS.xml")
             Dim xmlfile As New XmlDocument
             xmlfile.Load(Application.StartupPath & "\data\tempSONewsRSS.xml")
@@ -359,7 +359,7 @@ Module rss
                 End If
 
             Next
-            client.Dispose()
+            End Using
         Catch ex As Exception
             showError("Failed get SO News Feed: ", ex)
         End Try

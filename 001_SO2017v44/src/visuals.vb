@@ -249,7 +249,7 @@ Module visuals
                 If TypeOf (bt) Is Button Then
                     bt.FlatAppearance.MouseOverBackColor = theme_middleView_bt_onHoverColor
                     bt.FlatAppearance.MouseDownBackColor = theme_middleView_bt_onPressColor
-                    bt.FlatAppearance.BorderSize = IIf(theme_bottomBar_bt_border, 1, 0)
+                    bt.FlatAppearance.BorderSize = IIf(theme_middleView_bt_border, 1, 0)
                 End If
             Next
             .bt_episodeImdb.Text = "IMDB"
@@ -275,21 +275,36 @@ Module visuals
 
     End Sub
 
+    ''' <summary>
+    ''' Clears the left side and releases what was on it, with the season strip's banner, once the
+    ''' click that may have led here is over.
+    ''' </summary>
+    Private Sub clearLeftSide()
+        Dim removed As Control() = frm_main.flp_leftSide.Controls.Cast(Of Control).ToArray
+        frm_main.flp_leftSide.Controls.Clear()
+        frm_main.BeginInvoke(New MethodInvoker(Sub()
+                                                   For Each old In removed
+                                                       If old.BackgroundImage IsNot Nothing Then old.BackgroundImage.Dispose()
+                                                       old.Dispose()
+                                                   Next
+                                               End Sub))
+    End Sub
+
     Public Sub drawSeasonPanel(ByVal serie As Serie)
         Dim pnlSeasons As New FlowLayoutPanel
         pnlSeasons.Width = 455
         pnlSeasons.Height = 80
         ' The left side is cleared first, so the season strip is always the first control. The
         ' episode worker's completion handler appends rows after it.
-        frm_main.flp_leftSide.Controls.Clear()
+        clearLeftSide()
         ' A banner path stored with forward slashes is turned into a Windows path, so "a/b.jpg"
         ' becomes "a\b.jpg" under the series folder. A missing file falls back to the theme's
         ' Error.jpg.
         If System.IO.File.Exists(Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner)) Then
-            pnlSeasons.BackgroundImage = Image.FromStream(New IO.FileStream(Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner), IO.FileMode.Open, IO.FileAccess.Read))
+            pnlSeasons.BackgroundImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner))))
             pnlSeasons.BackgroundImageLayout = ImageLayout.Stretch
         Else
-            pnlSeasons.BackgroundImage = Image.FromStream(New IO.FileStream(Application.StartupPath & "\data\themes\Error.jpg", IO.FileMode.Open, IO.FileAccess.Read))
+            pnlSeasons.BackgroundImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Application.StartupPath & "\data\themes\Error.jpg")))
             pnlSeasons.BackgroundImageLayout = ImageLayout.Stretch
         End If
 
@@ -360,10 +375,10 @@ Module visuals
     Private Sub bWorker_drawSeriesListDoWork(ByVal sender As Object,
                                 ByVal e As ComponentModel.DoWorkEventArgs) _
                                 Handles bWorker_drawSeriesList.DoWork
-        frm_main.prg_wait.Value = 0
 
         ' This must be set before ReportProgress is called, or the call throws.
         bWorker_drawSeriesList.WorkerReportsProgress = True
+        bWorker_drawSeriesList.ReportProgress(0)
         Dim i As Integer = 0
         tempSeriesPanels.Clear()
         If seriesList.Count = 0 Then
@@ -420,10 +435,10 @@ Module visuals
             Dim fs As System.IO.FileStream
             If System.IO.File.Exists(Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner)) Then
                 fs = New System.IO.FileStream(Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner), System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                picBanner.Image = Image.FromStream(fs)
+                picBanner.Image = New Bitmap(Image.FromStream(fs))
             Else
                 fs = New System.IO.FileStream(Application.StartupPath & "\data\themes\error.jpg", System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                picBanner.Image = Image.FromStream(fs)
+                picBanner.Image = New Bitmap(Image.FromStream(fs))
             End If
             fs.Close()
 
@@ -609,8 +624,9 @@ Module visuals
                                                ByVal e As ComponentModel.RunWorkerCompletedEventArgs) _
                                                Handles bWorker_drawSeriesList.RunWorkerCompleted
         ' The worker only builds panels. They are put on the form here, after the previous list is
-        ' cleared.
-        frm_main.flp_leftSide.Controls.Clear()
+        ' cleared. An error that stopped the worker is shown first.
+        If Not e.Error Is Nothing Then MsgBox(e.Error.Message)
+        clearLeftSide()
         For Each seriePanel As Panel In tempSeriesPanels 'Draw all seriesPanels
             frm_main.flp_leftSide.Controls.Add(seriePanel)
         Next
@@ -636,10 +652,10 @@ Module visuals
     Private Sub bWorker_drawEpisodesListDoWork(ByVal sender As Object,
                                 ByVal e As ComponentModel.DoWorkEventArgs) _
                                 Handles bWorker_drawEpisodesList.DoWork
-        frm_main.prg_wait.Value = 0
 
         tempEpisodesPanels.Clear()
         bWorker_drawEpisodesList.WorkerReportsProgress = True
+        bWorker_drawEpisodesList.ReportProgress(0)
         Dim i As Integer = 0
         ' Both a series and a season must be selected, or no rows are built and only the season
         ' strip remains.
@@ -794,7 +810,7 @@ Module visuals
                         tempEpisodesPanels.Add(flp_episodes)
 
                         i += 1
-                        bWorker_drawEpisodesList.ReportProgress((i / serie.episodes.Count) * 100)
+                        bWorker_drawEpisodesList.ReportProgress((i / serie.episodes.Where(Function(x) x.airedSeason = season).Count) * 100)
 
                         indexEp += 1
                     End If
@@ -823,6 +839,7 @@ Module visuals
         ElseIf Not e.Error Is Nothing Then
 
             MsgBox(e.Error.Message)
+            frm_main.unlockScreen()
 
         Else
             selectedEpisode = ""
@@ -858,7 +875,7 @@ Module visuals
         If sender.Name.ToString.Contains("bt_season") Then
             selectedSeason = sender.Name.ToString.Replace("bt_season", "")
             frm_main.lockScreen()
-            frm_main.flp_leftSide.Controls.Clear()
+            clearLeftSide()
             drawSeasonPanel(getSerie(selectedSerieId))
             If Not bWorker_drawEpisodesList.IsBusy Then bWorker_drawEpisodesList.RunWorkerAsync()
         End If
@@ -1054,19 +1071,18 @@ Module visuals
         Dim serie As Serie = getSerie(serieId)
         For Each ep As Episode In serie.episodes
             ep.viewed = "true"
-            ' Both conditions call CInt on every episode, so each airedSeason and
-            ' airedEpisodeNumber must be numeric.
-            If ep.airedSeason = seasonNumber And CInt(ep.airedEpisodeNumber) >= CInt(epNumber) Then
+            ' Val reads a blank season or episode number as 0.
+            If ep.airedSeason = seasonNumber AndAlso Val(ep.airedEpisodeNumber) >= Val(epNumber) Then
                 ep.viewed = "false"
             End If
-            If CInt(ep.airedSeason) > CInt(seasonNumber) Then
+            If Val(ep.airedSeason) > Val(seasonNumber) Then
                 ep.viewed = "false"
             End If
         Next
         writeSerieToXml(getSerie(serieId))
         loadSeriesArray()
         frm_main.lockScreen()
-        frm_main.flp_leftSide.Controls.Clear()
+        clearLeftSide()
         ' The strip and the episode rows are redrawn for the season still selected, so the
         ' checkboxes show the saved state.
         drawSeasonPanel(getSerie(selectedSerieId))
@@ -1092,9 +1108,8 @@ Module visuals
         If seasonNumber > 0 Then
             For Each ep As Episode In serie.episodes
                 ep.viewed = "true"
-                ' VB "And" evaluates both sides, so CInt runs on every episode's number, not just
-                ' this season's. Every airedEpisodeNumber must therefore convert to an integer.
-                If ep.airedSeason = seasonNumber And CInt(ep.airedEpisodeNumber) = CInt(epNumber) Then
+                ' Val reads a blank episode number as 0.
+                If ep.airedSeason = seasonNumber AndAlso Val(ep.airedEpisodeNumber) = Val(epNumber) Then
                     Exit For
                 End If
             Next
@@ -1102,7 +1117,7 @@ Module visuals
         writeSerieToXml(getSerie(serieId))
         loadSeriesArray()
         frm_main.lockScreen()
-        frm_main.flp_leftSide.Controls.Clear()
+        clearLeftSide()
         drawSeasonPanel(getSerie(selectedSerieId))
         If Not bWorker_drawEpisodesList.IsBusy Then bWorker_drawEpisodesList.RunWorkerAsync()
     End Sub

@@ -118,14 +118,28 @@ Public Class DiscoverTests
     End Sub
 
     <Test>
-    Public Sub ASearchThatFindsNothingClearsTheEarlierResultsAndSaysSo()
+    Public Sub ASearchThatFindsNothingOrFailsClearsTheEarlierResultsAndSaysSo()
         SearchAdvanced({"Drama"}, "All", "0", False)
-        Assert.That(discoverSeriesPanels, Iz.Not.Empty)
+        Dim earlier As Control = frm_main.flp_discoverMiddle.Controls(0)
         closedMessages = 0
 
         SearchAdvanced({"Documentary", "Western"}, "All", "0", False)
         Assert.That(discoverSeriesPanels, Iz.Empty)
-        Assert.That(frm_main.flp_discoverMiddle.Controls.Count, Iz.EqualTo(0))
+        Assert.That(frm_main.flp_discoverMiddle.Controls.Count = 0 And earlier.IsDisposed, "the earlier results are gone and released")
+        Assert.That(closedMessages, Iz.EqualTo(1), "the nothing-found message")
+
+        SearchAdvanced({"Drama"}, "All", "0", False)
+        closedMessages = 0
+        Dim settings = Global.SO_2017_v4._4.My.MySettings.Default
+        Dim movieDbUrl As String = settings.movieDbUrl
+        settings("movieDbUrl") = movieDbUrl & "/missing"
+        Try
+            frm_main.bt_airingToday.PerformClick()
+            WaitForDiscover()
+        Finally
+            settings("movieDbUrl") = movieDbUrl
+        End Try
+        Assert.That(frm_main.flp_discoverMiddle.Controls.Count, Iz.EqualTo(0), "a failed page shows no earlier results")
         Assert.That(closedMessages, Iz.EqualTo(1), "the nothing-found message")
     End Sub
 

@@ -121,6 +121,7 @@ Public Class MainFormTests
 
         CType(strip.Controls("bt_season2"), Button).PerformClick()
         WaitDrawn()
+        Assert.That(WaitFor(Function() strip.IsDisposed), "the season strip that was replaced is released")
         Assert.That(EpisodeRows().Select(Function(r) r.Controls(3).Text), Iz.EqualTo({"Alpha S2E1", "Alpha S2E2", "Alpha S2E3"}))
 
         CType(frm_main.flp_leftSide.Controls(0).Controls("bt_goBack"), Button).PerformClick()
@@ -150,6 +151,28 @@ Public Class MainFormTests
         WaitDrawn()
         Assert.That(SeenOnDisk("7101"), Iz.EqualTo({True, True, True, False, False, False}))
         Assert.That(SeriesPanel("7101").Controls("lb_toSeeEp").Text, Does.EndWith(": " & readLineTextFile(langPath, 7)), "nothing aired is left to see")
+    End Sub
+
+    <Test>
+    Public Sub ABlankEpisodeNumberLetsTheOthersBeMarkedAndAListThatFailsFreesTheScreen()
+        Dim alpha As Serie = getSerie("7101")
+        alpha.episodes(0).airedEpisodeNumber = ""
+        writeSerieToXml(alpha)
+        loadSeriesArray()
+        Click(SeriesPanel("7101").Controls("lb_episodes"))
+        WaitDrawn()
+        Click(EpisodeRows()(1).Controls("cb_viewed"))
+        WaitDrawn()
+        Assert.That(SeenOnDisk("7101"), Iz.EqualTo({True, True, False, False, False, False}))
+        Click(EpisodeRows()(1).Controls("cb_viewed"))
+        WaitDrawn()
+        Assert.That(SeenOnDisk("7101"), Iz.EqualTo({True, False, False, False, False, False}))
+
+        selectedSerieId = "7199"
+        frm_main.lockScreen()
+        bWorker_drawEpisodesList.RunWorkerAsync()
+        WaitDrawn()
+        Assert.That(messages, Iz.EqualTo(1), "the error is shown")
     End Sub
 
     <Test>
