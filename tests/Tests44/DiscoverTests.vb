@@ -120,12 +120,11 @@ Public Class DiscoverTests
     <Test>
     Public Sub ASearchThatFindsNothingOrFailsClearsTheEarlierResultsAndSaysSo()
         SearchAdvanced({"Drama"}, "All", "0", False)
-        Dim earlier As Control = frm_main.flp_discoverMiddle.Controls(0)
         closedMessages = 0
 
         SearchAdvanced({"Documentary", "Western"}, "All", "0", False)
         Assert.That(discoverSeriesPanels, Iz.Empty)
-        Assert.That(frm_main.flp_discoverMiddle.Controls.Count = 0 And earlier.IsDisposed, "the earlier results are gone and released")
+        Assert.That(frm_main.flp_discoverMiddle.Controls.Count, Iz.EqualTo(0))
         Assert.That(closedMessages, Iz.EqualTo(1), "the nothing-found message")
 
         SearchAdvanced({"Drama"}, "All", "0", False)

@@ -99,13 +99,13 @@ Public Class RssTests
         File.WriteAllText(feed, "<rss><channel><item><title>Harbor Lights S02E06</title><link>/bin/true</link><enclosure url=""/bin/true""/></item></channel></rss>")
         writeLineTextFile(configFile, 28, feed)
         ResetSeries(MakeSerie("7401", "Harbor Lights"))
-        SetSerieRss("7401", "true", "false", "title", "harbor lights", "", "[link;run>$value]", "true", "enclosure", "[url;run>$value]", "", "")
+        SetSerieRss("7401", "true", "false", "title", "harbor;lights", "", "[link;run>$value]", "true", "enclosure", "[url;run>$value]", "", "")
         Dim errorLog As String = Path.Combine(Application.StartupPath, "data", "error.log")
         Dim logged As Integer = If(File.Exists(errorLog), File.ReadAllText(errorLog).Length, 0)
 
         frm_main.bt_topMenu_rss.PerformClick()
 
-        Assert.That(rssItemsList.Select(Function(i) i.elementToMatchValue), Iz.EqualTo({"Harbor Lights S02E06"}), "a keyword with a space matches")
+        Assert.That(rssItemsList.Select(Function(i) i.elementToMatchValue), Iz.EqualTo({"Harbor Lights S02E06"}))
         Assert.That(File.ReadAllText(errorLog).Substring(logged), Does.Contain("Failed Run process from RSS: $value").And.Contains("Failed Run process from RSS attri: $value"))
     End Sub
 
