@@ -293,22 +293,24 @@ Public Class formOptions
     Private Sub cb_rssActive_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_rssActive.CheckedChanged
         writeLineTextFile(fileConfig, 27, sender.checked.ToString.ToLower)
         pnl_rssSeries.Enabled = sender.checked
-        ' This converts minutes to milliseconds, so 15 gives 900000. CInt throws on non-numeric
-        ' text. Empty text keeps the current interval.
-        If tb_rssUpdateTime.Text <> "" Then frm_main.tmr_rssGetFeed.Interval = 60000 * CInt(tb_rssUpdateTime.Text)
+        ' This converts minutes to milliseconds, so 15 gives 900000. Empty text or minutes that
+        ' no timer takes (see validMinutes) keep the current interval.
+        If validMinutes(tb_rssUpdateTime.Text) Then frm_main.tmr_rssGetFeed.Interval = 60000 * CInt(tb_rssUpdateTime.Text)
         ' The timer follows the checkbox even when the interval was left unchanged.
         frm_main.tmr_rssGetFeed.Enabled = sender.checked
     End Sub
 
     Sub lbl_rssSaveSettings_Click(sender As Object, e As EventArgs) Handles lbl_rssSaveSettings.Click
+        If tb_rssUpdateTime.Text <> "" And Not validMinutes(tb_rssUpdateTime.Text) Then MsgBox(readLineTextFile(langPath, 62) & ": " & tb_rssUpdateTime.Text, MsgBoxStyle.Exclamation) : Exit Sub
         writeLineTextFile(fileConfig, 28, tb_rssUrl.Text)
         writeLineTextFile(fileConfig, 29, tb_rssChannel.Text)
         writeLineTextFile(fileConfig, 30, tb_rssUpdateTime.Text)
 
         MsgBox(readLineTextFile(langPath, 67))
 
-        ' The timer is only started here. If the feed is inactive, the new values are saved but
-        ' the timer is not touched.
+        ' Minutes that no timer takes were refused above, before anything was written. The timer
+        ' is only started here. If the feed is inactive, the new values are saved but the timer is
+        ' not touched.
         If ckb_rssActive.Checked And tb_rssUpdateTime.Text <> "" Then
             frm_main.tmr_rssGetFeed.Interval = CInt(tb_rssUpdateTime.Text) * 60000
             frm_main.tmr_rssGetFeed.Enabled = True
@@ -321,11 +323,12 @@ Public Class formOptions
     Private Sub ckb_rssNewsActive_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_rssNewsActive.CheckedChanged
         writeLineTextFile(fileConfig, 31, sender.checked.ToString.ToLower)
         pnl_rssNews.Enabled = sender.checked
-        If tb_rssNewsUpdateTime.Text <> "" Then frm_main.tmr_rssGetFeedNews.Interval = 60000 * CInt(tb_rssNewsUpdateTime.Text)
+        If validMinutes(tb_rssNewsUpdateTime.Text) Then frm_main.tmr_rssGetFeedNews.Interval = 60000 * CInt(tb_rssNewsUpdateTime.Text)
         frm_main.tmr_rssGetFeedNews.Enabled = sender.checked
     End Sub
 
     Private Sub lbl_rssNewsSaveSetting_Click(sender As Object, e As EventArgs) Handles lbl_rssNewsSaveSetting.Click
+        If tb_rssNewsUpdateTime.Text <> "" And Not validMinutes(tb_rssNewsUpdateTime.Text) Then MsgBox(readLineTextFile(langPath, 62) & ": " & tb_rssNewsUpdateTime.Text, MsgBoxStyle.Exclamation) : Exit Sub
         writeLineTextFile(fileConfig, 32, tb_rssNewsUrl.Text)
         writeLineTextFile(fileConfig, 33, tb_rssNewsUpdateTime.Text)
 

@@ -117,6 +117,29 @@ Public Class SettingsTests
     End Sub
 
     <Test>
+    Public Sub FeedMinutesThatNoTimerTakesAreRefusedAtSaveAndKeepTheIntervalWhenTicked()
+        Dim feedLines As Func(Of List(Of String)) = Function() Enumerable.Range(28, 6).Select(Function(i) readLineTextFile(configFile, i)).ToList
+        Dim saved As List(Of String) = feedLines()
+        InWindow(Sub() frm_main.bt_options.PerformClick(),
+                 Sub(w)
+                     For Each feed In {New Object() {formOptions.ckb_rssActive, formOptions.tb_rssUpdateTime, frm_main.tmr_rssGetFeed, formOptions.lbl_rssSaveSettings},
+                                       New Object() {formOptions.ckb_rssNewsActive, formOptions.tb_rssNewsUpdateTime, frm_main.tmr_rssGetFeedNews, formOptions.lbl_rssNewsSaveSetting}}
+                         Dim timer As Timer = feed(2)
+                         feed(0).Checked = False
+                         timer.Interval = 300000
+                         For Each minutes In {"abc", "0", "99999999"}
+                             feed(1).Text = minutes
+                             feed(0).Checked = True
+                             Assert.That(timer.Interval = 300000 And timer.Enabled, "the interval stays and the timer runs")
+                             InWindow(Sub() Click(feed(3)), Nothing)
+                             feed(0).Checked = False
+                         Next
+                     Next
+                 End Sub)
+        Assert.That(feedLines(), Iz.EqualTo(saved), "nothing was written")
+    End Sub
+
+    <Test>
     Public Sub OptionsListThemesAndLanguagesAndSaveTheThemeAndProgramNews()
         Dim night As String = Path.Combine(themeFolder, "Night")
         Directory.CreateDirectory(night)
