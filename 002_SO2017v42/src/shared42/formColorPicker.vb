@@ -27,6 +27,7 @@ Public Class formColorPicker
         If clr.ShowDialog() = Windows.Forms.DialogResult.OK Then
             sender.backcolor = clr.Color
         End If
+        clr.Dispose()
     End Sub
 
     Private Sub bt_saveTheme_Click(sender As Object, e As EventArgs) Handles bt_saveTheme.Click
