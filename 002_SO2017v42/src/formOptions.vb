@@ -170,12 +170,14 @@ Public Class formOptions
     Private Sub cb_rssActive_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_rssActive.CheckedChanged
         writeLineTextFile(fileConfig, 27, sender.checked.ToString.ToLower)
         pnl_rssOptions.Enabled = sender.checked
-        ' Minutes to milliseconds, e.g. 5 gives 300000. Text that is not a whole number throws on
-        ' CInt, and 0 is rejected by Timer.Interval.
-        If Not tb_rssUpdateTime.Text = "" Then formMain.tmr_rssGetFeed.Interval = 60000 * CInt(tb_rssUpdateTime.Text)
+        ' Minutes to milliseconds, e.g. 5 gives 300000. Text that is not a valid number of minutes
+        ' (validMinutes), empty included, keeps the timer's interval.
+        If validMinutes(tb_rssUpdateTime.Text) Then formMain.tmr_rssGetFeed.Interval = 60000 * CInt(tb_rssUpdateTime.Text)
         formMain.tmr_rssGetFeed.Enabled = sender.checked
     End Sub
     Sub lbl_rssSaveSettings_Click(sender As Object, e As EventArgs) Handles lbl_rssSaveSettings.Click
+        ' A time that is not a valid number of minutes is refused before anything is saved.
+        If tb_rssUpdateTime.Text <> "" And Not validMinutes(tb_rssUpdateTime.Text) Then MsgBox(readLineTextFile(langPath, 62) & ": " & tb_rssUpdateTime.Text, MsgBoxStyle.Exclamation) : Exit Sub
         writeLineTextFile(fileConfig, 28, tb_rssUrl.Text)
         writeLineTextFile(fileConfig, 29, tb_rssChannel.Text)
         writeLineTextFile(fileConfig, 30, tb_rssUpdateTime.Text)
@@ -195,11 +197,12 @@ Public Class formOptions
     Private Sub ckb_rssNewsActive_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_rssNewsActive.CheckedChanged
         writeLineTextFile(fileConfig, 31, sender.checked.ToString.ToLower)
         pnl_rssNews.Enabled = sender.checked
-        If Not tb_rssNewsUpdateTime.Text = "" Then formMain.tmr_rssGetFeedNews.Interval = 60000 * CInt(tb_rssNewsUpdateTime.Text)
+        If validMinutes(tb_rssNewsUpdateTime.Text) Then formMain.tmr_rssGetFeedNews.Interval = 60000 * CInt(tb_rssNewsUpdateTime.Text)
         formMain.tmr_rssGetFeedNews.Enabled = sender.checked
     End Sub
 
     Private Sub lbl_rssNewsSaveSetting_Click(sender As Object, e As EventArgs) Handles lbl_rssNewsSaveSetting.Click
+        If tb_rssNewsUpdateTime.Text <> "" And Not validMinutes(tb_rssNewsUpdateTime.Text) Then MsgBox(readLineTextFile(langPath, 62) & ": " & tb_rssNewsUpdateTime.Text, MsgBoxStyle.Exclamation) : Exit Sub
         writeLineTextFile(fileConfig, 32, tb_rssNewsUrl.Text)
         writeLineTextFile(fileConfig, 33, tb_rssNewsUpdateTime.Text)
         MsgBox(readLineTextFile(langPath, 67))

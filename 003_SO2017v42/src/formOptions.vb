@@ -328,8 +328,9 @@ Public Class formOptions
 
         pnl_rssOptions.Enabled = sender.checked
 
-        ' An empty box leaves the timer's current interval unchanged.
-        If Not tb_rssUpdateTime.Text = "" Then
+        ' An empty box, or text that is not a valid number of minutes (validMinutes), leaves the
+        ' timer's current interval unchanged.
+        If validMinutes(tb_rssUpdateTime.Text) Then
             ' The box is in minutes and Interval is in milliseconds, so 15 becomes 15 × 60000 =
             ' 900000. The interval is set before the timer is enabled below.
             formMain.tmr_rssGetFeed.Interval = 60000 * CInt(tb_rssUpdateTime.Text)
@@ -339,6 +340,8 @@ Public Class formOptions
     End Sub
 
     Sub lbl_rssSaveSettings_Click(sender As Object, e As EventArgs) Handles lbl_rssSaveSettings.Click
+        ' An interval that is not a valid number of minutes is refused before anything is saved.
+        If tb_rssUpdateTime.Text <> "" And Not validMinutes(tb_rssUpdateTime.Text) Then MsgBox(readLineTextFile(visuals.langPath, 62) & ": " & tb_rssUpdateTime.Text, MsgBoxStyle.Exclamation) : Exit Sub
 
         writeLineTextFile(visuals.fileConfig, 28, tb_rssUrl.Text)
         writeLineTextFile(visuals.fileConfig, 29, tb_rssChannel.Text)
@@ -364,7 +367,7 @@ Public Class formOptions
 
         pnl_rssNews.Enabled = sender.checked
 
-        If Not tb_rssNewsUpdateTime.Text = "" Then
+        If validMinutes(tb_rssNewsUpdateTime.Text) Then
             ' The conversion is minutes × 60000 ms, so 30 becomes 1800000.
             formMain.tmr_rssGetFeedNews.Interval = 60000 * CInt(tb_rssNewsUpdateTime.Text)
         End If
@@ -374,6 +377,7 @@ Public Class formOptions
     End Sub
 
     Private Sub lbl_rssNewsSaveSetting_Click(sender As Object, e As EventArgs) Handles lbl_rssNewsSaveSetting.Click
+        If tb_rssNewsUpdateTime.Text <> "" And Not validMinutes(tb_rssNewsUpdateTime.Text) Then MsgBox(readLineTextFile(visuals.langPath, 62) & ": " & tb_rssNewsUpdateTime.Text, MsgBoxStyle.Exclamation) : Exit Sub
 
         writeLineTextFile(visuals.fileConfig, 32, tb_rssNewsUrl.Text)
         writeLineTextFile(visuals.fileConfig, 33, tb_rssNewsUpdateTime.Text)

@@ -76,4 +76,22 @@ Public Class Options42Tests
         Assert.That(formMain.tmr_rssGetFeedNews.Enabled, "the start goes on to the news timer")
         Assert.That(formMain.tmr_rssGetFeed.Interval = 300000 And formMain.tmr_rssGetFeedNews.Interval = 300000, "the designer's five minutes")
     End Sub
+
+    <Test>
+    Public Sub BadMinutesAreRefusedAtSaveAndAToggleKeepsTheInterval()
+        writeLineTextFile(fileConfig, 27, "true") : writeLineTextFile(fileConfig, 30, "5")
+        writeLineTextFile(fileConfig, 31, "true") : writeLineTextFile(fileConfig, 33, "10")
+        formMain.tmr_rssGetFeed.Interval = 5 * 60000 : formMain.tmr_rssGetFeedNews.Interval = 10 * 60000
+        InOptions(Sub(o)
+                      o.tb_rssUpdateTime.Text = "0"
+                      o.tb_rssNewsUpdateTime.Text = "ten"
+                      Assert.That(AnswerDialog(Sub() Click(o.lbl_rssSaveSettings), Sub(m) m.Close()) & AnswerDialog(Sub() Click(o.lbl_rssNewsSaveSetting), Sub(m) m.Close()),
+                                  Does.Contain(readLineTextFile(langPath, 62) & ": 0").And.Contains(": ten").And.Not.Contains(readLineTextFile(langPath, 67)))
+                      o.ckb_rssActive.Checked = False : o.ckb_rssNewsActive.Checked = False
+                      o.ckb_rssActive.Checked = True : o.ckb_rssNewsActive.Checked = True
+                  End Sub)
+        Assert.That({30, 33}.Select(Function(n) readLineTextFile(fileConfig, n)), Iz.EqualTo({"5", "10"}), "nothing is saved")
+        Assert.That(formMain.tmr_rssGetFeed.Interval = 5 * 60000 And formMain.tmr_rssGetFeedNews.Interval = 10 * 60000, "the timers keep their minutes")
+        Assert.That(formMain.tmr_rssGetFeed.Enabled And formMain.tmr_rssGetFeedNews.Enabled, "and follow their boxes")
+    End Sub
 End Class
