@@ -51,7 +51,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
             Dim removeSerie As Serie = getSerie(selectedSerieId)
 
-            If Not IsNothing(removeSerie) And MsgBox(readLineTextFile(langPath, 41) + " " + removeSerie.seriesName + "?", vbYesNo) = vbYes Then
+            If Not IsNothing(removeSerie) AndAlso MsgBox(readLineTextFile(langPath, 41) + " " + removeSerie.seriesName + "?", vbYesNo) = vbYes Then
 
                 ' The banner path is stored with "/" separators and is converted to "\" before
                 ' joining it under the series folder.
@@ -111,7 +111,7 @@ Public Class formMain
         Me.flp_showHide.Hide()
         Me.flp_rightSide.Hide()
         Me.panel_wait.Show()
-        bWorker_updateDatabase.RunWorkerAsync()
+        If Not bWorker_updateDatabase.IsBusy Then bWorker_updateDatabase.RunWorkerAsync()
     End Sub
 
     'Opens Options
@@ -158,7 +158,8 @@ Public Class formMain
     'Filters Series - All
     Private Sub bt_allSeries_Click(sender As Object, e As EventArgs) Handles bt_allSeries.Click
         ' The filter text and type are captured before the worker starts. The types used here are
-        ' "all", "archive" and "toSee".
+        ' "all", "archive" and "toSee". A click while the list is still drawn is left out.
+        If bWorker_drawSeriesList.IsBusy Then Exit Sub
         sortText = Me.tb_filter.Text
         sortType = "all"
         Me.panel_wait.Show()
@@ -176,6 +177,7 @@ Public Class formMain
     'Filters Series - Archived
     Private Sub bt_archive_Click(sender As Object, e As EventArgs) Handles bt_archive.Click
         ' Same sequence as "all", with sortType "archive".
+        If bWorker_drawSeriesList.IsBusy Then Exit Sub
         sortText = Me.tb_filter.Text
         sortType = "archive"
         Me.panel_wait.Show()
@@ -191,6 +193,7 @@ Public Class formMain
     'Filters Series - Not Archived
     Private Sub bt_toSee_Click(sender As Object, e As EventArgs) Handles bt_toSee.Click
         ' Same sequence as "all", with sortType "toSee".
+        If bWorker_drawSeriesList.IsBusy Then Exit Sub
         sortText = Me.tb_filter.Text
         sortType = "toSee"
         Me.panel_wait.Show()

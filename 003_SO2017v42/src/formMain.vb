@@ -37,8 +37,8 @@ Public Class formMain
 
         panel_wait.Show()
         flp_showHide.Visible = False
-        ' RunWorkerAsync throws while the worker is still busy. This holds for every start of
-        ' bWorker_drawSeriesList and bWorker_updateDatabase in this form.
+        ' RunWorkerAsync throws while the worker is still busy, so the buttons and the timer of
+        ' this form start bWorker_drawSeriesList and bWorker_updateDatabase only when it is free.
         bWorker_drawSeriesList.RunWorkerAsync()
 
         'subtitles
@@ -124,7 +124,7 @@ Public Class formMain
         flp_showHide.Hide()
         flp_rightSide.Hide()
         panel_wait.Show()
-        apiCommand.bWorker_updateDatabase.RunWorkerAsync()
+        If Not apiCommand.bWorker_updateDatabase.IsBusy Then apiCommand.bWorker_updateDatabase.RunWorkerAsync()
     End Sub
     Private Sub button_Options_Click(sender As Object, e As EventArgs) Handles button_Options.Click
         formOptions.ShowDialog()
@@ -156,6 +156,7 @@ Public Class formMain
         End If
     End Sub
     Private Sub bt_allSeries_Click(sender As Object, e As EventArgs) Handles bt_allSeries.Click
+        If bWorker_drawSeriesList.IsBusy Then Exit Sub
         sortText = tb_filter.Text
         sortType = "all"
         panel_wait.Show()
@@ -166,6 +167,7 @@ Public Class formMain
         bWorker_drawSeriesList.RunWorkerAsync()
     End Sub
     Private Sub bt_archive_Click(sender As Object, e As EventArgs) Handles bt_archive.Click
+        If bWorker_drawSeriesList.IsBusy Then Exit Sub
         sortText = tb_filter.Text
         sortType = "archive"
         panel_wait.Show()
@@ -175,6 +177,7 @@ Public Class formMain
         bWorker_drawSeriesList.RunWorkerAsync()
     End Sub
     Private Sub bt_toSee_Click(sender As Object, e As EventArgs) Handles bt_toSee.Click
+        If bWorker_drawSeriesList.IsBusy Then Exit Sub
         sortText = tb_filter.Text
         sortType = "toSee"
         panel_wait.Show()
@@ -184,6 +187,7 @@ Public Class formMain
         bWorker_drawSeriesList.RunWorkerAsync()
     End Sub
     Private Sub bt_filter_Click(sender As Object, e As EventArgs) Handles bt_filter.Click
+        If bWorker_drawSeriesList.IsBusy Then Exit Sub
         sortText = tb_filter.Text
         panel_wait.Show()
 
@@ -383,9 +387,14 @@ Public Class formMain
     Private Sub bt_serieSubtitle_Click(sender As Object, e As EventArgs) Handles bt_serieSubtitle.Click
         If selectedSerieId <> "" AndAlso cb_serieSubtitles.SelectedIndex <> -1 Then
             ' The combo index picks the matching "name*url" entry, and every "$" in the url is
-            ' replaced by the series name. An entry with no "*" throws here.
-            Dim target As String = fileCommand.readLineTextFile(fileConfig, 46).Split(";")(cb_serieSubtitles.SelectedIndex).Split("*")(1).Replace("$", getSerie(selectedSerieId).seriesName)
-            System.Diagnostics.Process.Start(target)
+            ' replaced by the series name. An entry with no "*", or a link that nothing opens, is
+            ' logged as the other links are.
+            Try
+                Dim target As String = fileCommand.readLineTextFile(fileConfig, 46).Split(";")(cb_serieSubtitles.SelectedIndex).Split("*")(1).Replace("$", getSerie(selectedSerieId).seriesName)
+                System.Diagnostics.Process.Start(target)
+            Catch ex As Exception
+                showError("999", ex)
+            End Try
         End If
     End Sub
     ''' <summary>
@@ -420,13 +429,15 @@ Public Class formMain
                 Dim thisSerie As Serie = getSerie(selectedSerieId)
                 If File.Exists(Application.StartupPath & "\data\series\" & thisSerie.id & "\" & IIf(thisSerie.banner.Contains("/"), thisSerie.banner.Replace("/", "\"), thisSerie.banner)) Then
                     ' Image.FromStream needs its stream to stay open for as long as the image is
-                    ' used. The stored banner path uses "/" and is turned into a Windows path
-                    ' here.
-                    Dim fileStream As New FileStream(Application.StartupPath & "\data\series\" & thisSerie.id & "\" & IIf(thisSerie.banner.Contains("/"), thisSerie.banner.Replace("/", "\"), thisSerie.banner), FileMode.Open, FileAccess.Read)
-                    pb_seriesDetailsBanner.Image = Image.FromStream(fileStream)
+                    ' used, so a copy of it is shown and the stream is closed. The stored banner
+                    ' path uses "/" and is turned into a Windows path here.
+                    Using fileStream As New FileStream(Application.StartupPath & "\data\series\" & thisSerie.id & "\" & IIf(thisSerie.banner.Contains("/"), thisSerie.banner.Replace("/", "\"), thisSerie.banner), FileMode.Open, FileAccess.Read), banner As Image = Image.FromStream(fileStream)
+                        pb_seriesDetailsBanner.Image = New Bitmap(banner)
+                    End Using
                 Else
-                    Dim fileStream As New FileStream(Application.StartupPath & "\data\themes\" & "Error.jpg", FileMode.Open, FileAccess.Read)
-                    pb_seriesDetailsBanner.Image = Image.FromStream(fileStream)
+                    Using fileStream As New FileStream(Application.StartupPath & "\data\themes\" & "Error.jpg", FileMode.Open, FileAccess.Read), banner As Image = Image.FromStream(fileStream)
+                        pb_seriesDetailsBanner.Image = New Bitmap(banner)
+                    End Using
                 End If
             End If
         End If
@@ -772,7 +783,7 @@ Public Class formMain
             If Format(Now, "%H").ToString = "24" Or Format(Now, "%H").ToString = "0" Then
                 panel_wait.Show()
                 flp_showHide.Visible = False
-                bWorker_drawSeriesList.RunWorkerAsync()
+                If Not bWorker_drawSeriesList.IsBusy Then bWorker_drawSeriesList.RunWorkerAsync()
             End If
         End If
     End Sub

@@ -32,6 +32,8 @@ Public Class MainForm42Tests
         Assert.That(ShownTags(formMain.bt_archive), Iz.EqualTo({"7202"}))
         Assert.That(ShownTags(formMain.bt_toSee), Iz.EqualTo({"7201"}), "a series with every aired episode seen has nothing to see")
         Assert.That(ShownTags(formMain.bt_allSeries), Iz.EqualTo({"7201", "7203"}))
+        Click(formMain.bt_archive) : Click(formMain.bt_toSee)
+        Assert.That(WaitFor(Function() Not formMain.panel_wait.Visible) AndAlso ListedIds.SequenceEqual({"7202"}), "a second filter while the list is drawn is left out")
         formMain.tb_filter.Text = "gAM"
         Assert.That(ShownTags(formMain.bt_allSeries), Iz.EqualTo({"7203"}))
         Assert.That(ShownTags(formMain.bt_toSee), Iz.Empty)

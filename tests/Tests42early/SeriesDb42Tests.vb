@@ -19,8 +19,8 @@ Public Class SeriesDb42Tests
         Assert.That(WaitFor(Function() ListedIds.SequenceEqual({"80102"}) And Not formMain.panel_wait.Visible), "the added series is listed")
 
         Dim fetched As String = EditHere("80102")
-        Click(formMain.bt_updateDb)
-        Assert.That(WaitForUpdate(), "the update ends")
+        Click(formMain.bt_updateDb) : Click(formMain.bt_updateDb)
+        Assert.That(WaitForUpdate(), "the update ends; a second click while it runs starts none")
         loadSeriesArray()
         Assert.That(getSerie("80102").episodes(0).episodeName, Iz.EqualTo(fetched))
 
@@ -32,6 +32,10 @@ Public Class SeriesDb42Tests
         Assert.That(getSerie("80102"), Iz.Null)
         Assert.That(WaitFor(Function() ListedIds.Length = 0 And Not formMain.panel_wait.Visible), "the list is drawn without it")
         Assert.That(formMain.flp_seasons.Controls, Iz.Empty, "none of its seasons stays to be clicked")
+
+        selectedSerieId = "80102"
+        Assert.That(AnswerDialog(Sub() Click(formMain.button_removeSerie), Sub(d) d.Close()), Iz.Null, "a series no longer saved asks nothing")
+        selectedSerieId = ""
     End Sub
 
     <Test>

@@ -28,6 +28,8 @@ Public Class MainForm42LaterTests
 
     <Test>
     Public Sub FiltersShowArchivedToSeeAllAndTheNameFilterKeepsTheType()
+        Click(formMain.bt_archive) : Click(formMain.bt_allSeries)
+        Assert.That(WaitFor(Function() Not formMain.panel_wait.Visible) AndAlso ListedIds.SequenceEqual({"7302"}), "a second filter while the list is drawn is left out")
         Assert.That(ShownTags(formMain.bt_archive), Iz.EqualTo({"7302"}))
         Assert.That(ShownTags(formMain.bt_toSee), Iz.EqualTo({"7301"}))
         Assert.That(ShownTags(formMain.bt_allSeries), Iz.EqualTo({"7301", "7303"}))
