@@ -42,8 +42,9 @@ Module rss
                 If IO.File.Exists(Application.StartupPath & "\data\tempRSS.xml") Then
                     My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\data\tempRSS.xml")
                 End If
-                Dim webClient As New Net.WebClient()
-                webClient.DownloadFile(readLineTextFile(fileConfig, 28), Application.StartupPath & "\data\tempRSS.xml")
+                Using webClient As New Net.WebClient()
+                    webClient.DownloadFile(readLineTextFile(fileConfig, 28), Application.StartupPath & "\data\tempRSS.xml")
+                End Using
                 Dim rssXml As New XmlDocument()
                 rssXml.XmlResolver = Nothing
                 rssXml.Load(Application.StartupPath & "\data\tempRSS.xml")
@@ -54,7 +55,7 @@ Module rss
                     For Each keyword In listOfkeywords
                         Dim getElementNode As XmlNode = rssNode.SelectSingleNode(keyword.elementToMatch)
                         If Not IsNothing(getElementNode) And keyword.RssKeywords <> "" Then
-                            If verifyIdentifier(getElementNode.InnerText.ToLower.Replace(" ", ""), keyword.RssKeywords, keyword.RssNotKeywords) Then
+                            If verifyIdentifier(getElementNode.InnerText.ToLower.Replace(" ", ""), keyword.RssKeywords.Replace(" ", ""), keyword.RssNotKeywords.Replace(" ", "")) Then
                                 Dim playSoundNotiBefore As Boolean = playSoundNoti
                                 If keyword.showRssNotification = True Then
                                     playSoundNoti = True
@@ -78,9 +79,9 @@ Module rss
                                         rssItemElement.subElements.Add(subElement)
                                         If Not IsNothing(elementConfig.commandDownload) And elementConfig.commandDownload <> "" Then
                                             Try
-                                                Dim webClientDownload As New Net.WebClient()
-                                                webClientDownload.DownloadFile(xmlElement.InnerText, elementConfig.commandDownload)
-                                                webClientDownload.Dispose()
+                                                Using webClientDownload As New Net.WebClient()
+                                                    webClientDownload.DownloadFile(xmlElement.InnerText, elementConfig.commandDownload)
+                                                End Using
                                             Catch ex As Exception
                                                 showError("FAiled download file in Rss", ex)
                                             End Try
@@ -88,7 +89,7 @@ Module rss
                                         If Not IsNothing(elementConfig.commandRun) And elementConfig.commandRun <> "" Then
                                             Try
                                                 If elementConfig.commandRun = "$value" Then
-                                                    Process.Start(xmlElement.InnerText)
+                                                    If {"http", "https", "magnet"}.Contains(New Uri(xmlElement.InnerText).Scheme) Then Process.Start(xmlElement.InnerText) Else Throw New UriFormatException(xmlElement.InnerText)
                                                 Else
                                                     Process.Start(elementConfig.commandRun)
                                                 End If
@@ -120,9 +121,9 @@ Module rss
                                                     End If
                                                     If Not IsNothing(attributeTag.commandDownload) And attributeTag.commandDownload <> "" Then
                                                         Try
-                                                            Dim webClientDownload As New Net.WebClient()
-                                                            webClientDownload.DownloadFile(elementAttri.Value.ToString, attributeTag.commandDownload)
-                                                            webClientDownload.Dispose()
+                                                            Using webClientDownload As New Net.WebClient()
+                                                                webClientDownload.DownloadFile(elementAttri.Value.ToString, attributeTag.commandDownload)
+                                                            End Using
                                                         Catch ex As Exception
                                                             showError("FAiled download file in Rss attri", ex)
                                                         End Try
@@ -130,7 +131,7 @@ Module rss
                                                     If Not IsNothing(attributeTag.commandRun) And attributeTag.commandRun <> "" Then
                                                         Try
                                                             If attributeTag.commandRun = "$value" Then
-                                                                Process.Start(elementAttri.Value.ToString)
+                                                                If {"http", "https", "magnet"}.Contains(New Uri(elementAttri.Value.ToString).Scheme) Then Process.Start(elementAttri.Value.ToString) Else Throw New UriFormatException(elementAttri.Value.ToString)
                                                             Else
                                                                 Process.Start(attributeTag.commandRun)
                                                             End If
@@ -153,7 +154,7 @@ Module rss
                                     End If
                                 Next
                                 If alreadyExist = False Then
-                                    If playSoundNoti = True Then
+                                    If keyword.showRssNotification = True Then
                                         formMain.tab_main.SelectTab(2)
                                         formSeriesUpdated.lb_seriesUpdated.Items.Add(rssItemElement.elementToMatchValue & " " & fileCommand.readLineTextFile(langPath, 63))
                                     End If
@@ -163,7 +164,6 @@ Module rss
                         End If
                     Next
                 Next
-                webClient.Dispose()
             Catch ex As Exception
                 showError("Failed to connect to RSS feed", ex)
             End Try
@@ -195,8 +195,9 @@ Module rss
                 If IO.File.Exists(Application.StartupPath & "\data\tempNewsRSS.xml") Then
                     My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\data\tempNewsRSS.xml")
                 End If
-                Dim webClient As New Net.WebClient()
-                webClient.DownloadFile(readLineTextFile(fileConfig, 32), Application.StartupPath & "\data\tempNewsRSS.xml")
+                Using webClient As New Net.WebClient()
+                    webClient.DownloadFile(readLineTextFile(fileConfig, 32), Application.StartupPath & "\data\tempNewsRSS.xml")
+                End Using
                 Dim rssXml As New XmlDocument()
                 rssXml.XmlResolver = Nothing
                 rssXml.Load(Application.StartupPath & "\data\tempNewsRSS.xml")
@@ -233,7 +234,6 @@ Module rss
                         End If
                     Next
                 Next
-                webClient.Dispose()
             Catch ex As Exception
                 showError("Failed get News Feed: ", ex)
             End Try

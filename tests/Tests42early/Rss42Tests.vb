@@ -44,9 +44,11 @@ Public Class Rss42Tests
 
     <Test>
     Public Sub ANewMatchBeforeAKnownOneIsShown()
-        ResetSeries(MakeSerie("7422", "Harbor Lights"))
+        ResetSeries(MakeSerie("7422", "Harbor Lights"), MakeSerie("7424", "Copper Valley"))
         File.WriteAllLines(getSerieConfig("7422").serieConfigFile, {"true", "true", "title", "harbor;lights;1080p", "origins", "", "false", "", "", "", ""})
+        File.WriteAllLines(getSerieConfig("7424").serieConfigFile, {"true", "false", "title", "copper;valley", "", "", "false", "", "", "", ""})
         Click(formMain.lbl_checkRssNow)
+        Assert.That(formSeriesUpdated.lb_seriesUpdated.Items.Cast(Of String), Iz.EqualTo({"Harbor Lights S02E05 1080p " & readLineTextFile(langPath, 63)}), "a later series without notification is not listed")
         formSeriesUpdated.Hide()
         formSeriesUpdated.lb_seriesUpdated.Items.Clear()
         writeLineTextFile(getSerieConfig("7422").serieConfigFile, 4, "harbor;lights")
