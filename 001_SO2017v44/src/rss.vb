@@ -122,7 +122,7 @@ Module rss
                                         If IsNothing(ess.commandRun) = False And ess.commandRun <> "" Then
                                             Try
                                                 If ess.commandRun = "$value" Then
-                                                    If {"http", "https", "magnet"}.Contains(New Uri(element.InnerText).Scheme) Then System.Diagnostics.Process.Start(element.InnerText) Else Throw New UriFormatException(element.InnerText)
+                                                    startFeedLink(element.InnerText)
                                                 Else
                                                     System.Diagnostics.Process.Start(ess.commandRun)
                                                 End If
@@ -175,7 +175,7 @@ Module rss
                                                     If IsNothing(ess.commandRun) = False And ess.commandRun <> "" Then
                                                         Try
                                                             If ess.commandRun = "$value" Then
-                                                                If {"http", "https", "magnet"}.Contains(New Uri(elem.Value).Scheme) Then System.Diagnostics.Process.Start(elem.Value) Else Throw New UriFormatException(elem.Value)
+                                                                startFeedLink(elem.Value)
                                                             Else
                                                                 System.Diagnostics.Process.Start(ess.commandRun)
                                                             End If

@@ -664,6 +664,7 @@ Module visuals
             Dim serie As Serie = getSerie(selectedSerieId)
             ' The season is copied into a local before the rows are built.
             Dim season As String = selectedSeason
+            Dim seasonEpisodes As Integer = serie.episodes.Where(Function(x) x.airedSeason = season).Count
 
             'Titles
             With tempEpisodesPanels
@@ -810,7 +811,7 @@ Module visuals
                         tempEpisodesPanels.Add(flp_episodes)
 
                         i += 1
-                        bWorker_drawEpisodesList.ReportProgress((i / serie.episodes.Where(Function(x) x.airedSeason = season).Count) * 100)
+                        bWorker_drawEpisodesList.ReportProgress((i / seasonEpisodes) * 100)
 
                         indexEp += 1
                     End If

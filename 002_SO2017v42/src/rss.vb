@@ -89,7 +89,7 @@ Module rss
                                         If Not IsNothing(elementConfig.commandRun) And elementConfig.commandRun <> "" Then
                                             Try
                                                 If elementConfig.commandRun = "$value" Then
-                                                    If {"http", "https", "magnet"}.Contains(New Uri(xmlElement.InnerText).Scheme) Then Process.Start(xmlElement.InnerText) Else Throw New UriFormatException(xmlElement.InnerText)
+                                                    startFeedLink(xmlElement.InnerText)
                                                 Else
                                                     Process.Start(elementConfig.commandRun)
                                                 End If
@@ -131,7 +131,7 @@ Module rss
                                                     If Not IsNothing(attributeTag.commandRun) And attributeTag.commandRun <> "" Then
                                                         Try
                                                             If attributeTag.commandRun = "$value" Then
-                                                                If {"http", "https", "magnet"}.Contains(New Uri(elementAttri.Value.ToString).Scheme) Then Process.Start(elementAttri.Value.ToString) Else Throw New UriFormatException(elementAttri.Value.ToString)
+                                                                startFeedLink(elementAttri.Value.ToString)
                                                             Else
                                                                 Process.Start(attributeTag.commandRun)
                                                             End If

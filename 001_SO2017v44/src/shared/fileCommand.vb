@@ -58,6 +58,15 @@ Module fileCommand
     End Function
 
     ''' <summary>
+    ''' Opens a value that a feed hands to "run>$value" with the program that takes its kind of
+    ''' link, when it is an http, https or magnet link. Anything else, a program's path among
+    ''' them, throws UriFormatException and is not started.
+    ''' </summary>
+    Public Sub startFeedLink(value As String)
+        If {"http", "https", "magnet"}.Contains(New Uri(value).Scheme) Then Process.Start(value) Else Throw New UriFormatException(value)
+    End Sub
+
+    ''' <summary>
     ''' Fills seriesList from every data\series\*.xml. A file that can't be read is logged and
     ''' left out.
     ''' </summary>
