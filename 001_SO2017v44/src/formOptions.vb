@@ -13,7 +13,7 @@ Public Class formOptions
 
         ' This is the length of the themes path prefix. Substring(fix) cuts it off and leaves only
         ' the folder name. A Byte holds at most 255. Mono puts a "/" before the folder name.
-        Dim fix As Byte = CStr(Application.StartupPath & "\data\themes\").ToString.Length
+        Dim fix As Byte = (Application.StartupPath & "\data\themes\").Length
 
         Dim subdirectoryEntries As String() = Directory.GetDirectories(Application.StartupPath & "\data\themes\")
         Dim subdirectory As String
@@ -50,27 +50,27 @@ Public Class formOptions
             cb_updateHours.Items.Add(i.ToString)
             i += 1
         Loop Until i > 24
-        If readLineTextFile(fileConfig, 44).Split(";")(0).ToLower = "True".ToLower Then
+        If readLineTextFile(fileConfig, 44).Split(";")(0).ToLower = "true" Then
             ckb_updateHours.Checked = True
         Else : ckb_updateHours.Checked = False
         End If
-        cb_updateHours.SelectedItem = readLineTextFile(fileConfig, 44).Split(";")(1).ToString
+        cb_updateHours.SelectedItem = readLineTextFile(fileConfig, 44).Split(";")(1)
 
         ckb_seeUpdatedSeries.Text = readLineTextFile(langPath, 48)
-        If readLineTextFile(fileConfig, 26).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 26).ToLower = "true" Then
             ckb_seeUpdatedSeries.Checked = True
         Else : ckb_seeUpdatedSeries.Checked = False
         End If
 
         ckb_minimizeToTray.Text = readLineTextFile(langPath, 80)
-        If readLineTextFile(fileConfig, 45).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 45).ToLower = "true" Then
             ckb_minimizeToTray.Checked = True
         Else : ckb_minimizeToTray.Checked = False
         End If
 
 
         ckb_lockBounds.Text = readLineTextFile(langPath, 106)
-        If readLineTextFile(fileConfig, 2).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 2).ToLower = "true" Then
             ' Checking this box raises ckb_lockBounds_CheckedChanged, so opening the dialog with
             ' the lock on also re-applies the width and border style to frm_main.
             ckb_lockBounds.Checked = True
@@ -79,26 +79,26 @@ Public Class formOptions
 
 
         ckb_getInternetImg.Text = readLineTextFile(langPath, 82)
-        If readLineTextFile(fileConfig, 47).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 47).ToLower = "true" Then
             ckb_getInternetImg.Checked = True
         Else : ckb_getInternetImg.Checked = False
         End If
 
 
         ckb_changeImages.Text = readLineTextFile(langPath, 88)
-        If readLineTextFile(fileConfig, 48).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 48).ToLower = "true" Then
             ckb_changeImages.Checked = True
         Else : ckb_changeImages.Checked = False
         End If
 
         ckb_checkSONews.Text = readLineTextFile(langPath, 93)
-        If readLineTextFile(fileConfig, 49).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 49).ToLower = "true" Then
             ckb_checkSONews.Checked = True
         Else : ckb_checkSONews.Checked = False
         End If
 
         ckb_rssActive.Text = readLineTextFile(langPath, 64)
-        If readLineTextFile(fileConfig, 27).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 27).ToLower = "true" Then
             ckb_rssActive.Checked = True
             pnl_rssSeries.Enabled = True
         Else
@@ -113,7 +113,7 @@ Public Class formOptions
         tb_rssUpdateTime.Text = readLineTextFile(fileConfig, 30)
 
         ckb_rssNewsActive.Text = readLineTextFile(langPath, 75)
-        If readLineTextFile(fileConfig, 31).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 31).ToLower = "true" Then
             ckb_rssNewsActive.Checked = True
             pnl_rssNews.Enabled = True
         Else
@@ -198,7 +198,7 @@ Public Class formOptions
     End Sub
 
     Private Sub ckb_updateHours_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_updateHours.CheckedChanged
-        Dim a As String = readLineTextFile(fileConfig, 44).Split(";")(1).ToString
+        Dim a As String = readLineTextFile(fileConfig, 44).Split(";")(1)
         If loading = False Then writeLineTextFile(fileConfig, 44, sender.checked.ToString.ToLower & ";" & a)
     End Sub
 

@@ -467,7 +467,7 @@ Public Class frm_main
     Private Sub tmr_updateSeries_Tick(sender As Object, e As EventArgs) Handles tmr_updateSeries.Tick
         If Serie.replaceDate(Now) > CInt(lastUpdate) Then
             If readLineTextFile(fileConfig, 44).Split(";")(0).ToLower = "true" Then
-                If Format(Now, "%H").ToString = readLineTextFile(fileConfig, 44).Split(";")(1).ToString Then
+                If Format(Now, "%H") = readLineTextFile(fileConfig, 44).Split(";")(1) Then
                     lastUpdate = Serie.replaceDate(Now)
                     bt_updateDb_Click(bt_updateDb, EventArgs.Empty)
                 End If

@@ -144,7 +144,7 @@ Public Class frm_serieConfig
             ' onto this one config line, so "[a;run>x]" LF "[b]" LF is saved as "[a;run>x][b]".
             ' The brackets alone mark where each entry ends, and the line numbers of the file stay
             ' fixed.
-            writeLineTextFile(serieconfig.serieConfigFile, 6, rtb_elementsAndCommands.Text.ToString.Replace(vbLf, ""))
+            writeLineTextFile(serieconfig.serieConfigFile, 6, rtb_elementsAndCommands.Text.Replace(vbLf, ""))
         Else
             writeLineTextFile(serieconfig.serieConfigFile, 6, "")
         End If
@@ -157,7 +157,7 @@ Public Class frm_serieConfig
 
         If Not IsNothing(rtb_attributesAndCommands.Text) Then
 
-            writeLineTextFile(serieconfig.serieConfigFile, 9, rtb_attributesAndCommands.Text.ToString.Replace(vbLf, ""))
+            writeLineTextFile(serieconfig.serieConfigFile, 9, rtb_attributesAndCommands.Text.Replace(vbLf, ""))
         Else
             writeLineTextFile(serieconfig.serieConfigFile, 9, "")
         End If

@@ -154,7 +154,7 @@ Module rss
 
                                                 If elem.Name = ess.attributeId Then
                                                     Att.attributeId = elem.Name
-                                                    Att.attributeValue = elem.Value.ToString
+                                                    Att.attributeValue = elem.Value
 
                                                     rssitem.subAttributes.Add(Att)
                                                     If s.showRssNotification = True Then notifyRss = True
@@ -164,7 +164,7 @@ Module rss
                                                     If IsNothing(ess.commandDownload) = False And ess.commandDownload <> "" Then
                                                         Try
                                                             Using cliente As New WebClient
-                                                            cliente.DownloadFile(elem.Value.ToString, ess.commandDownload)
+                                                            cliente.DownloadFile(elem.Value, ess.commandDownload)
                                                             End Using
                                                         Catch ex As Exception
                                                             showError("Failed download file in Rss attri", ex)
@@ -269,7 +269,7 @@ Module rss
 
                         If IsNothing(element) = False Then
                             att.elementId = ess.elementId
-                            att.elementValue = element.InnerText.ToString
+                            att.elementValue = element.InnerText
 
 
                             rssitem.subElements.Add(att)
@@ -295,7 +295,7 @@ Module rss
         s.Append("  <!DOCTYPE html> 
                             <html> 
                                 <head> ")
-        If readLineTextFile(fileConfig, 43) Then s.Append(" <style> img { width: " & readLineTextFile(fileConfig, 41).ToString & "%; height:" & readLineTextFile(fileConfig, 42).ToString & "%; } image { width:" & readLineTextFile(fileConfig, 41) & "%; height:" & readLineTextFile(fileConfig, 42) & "%; } body { width:" & readLineTextFile(fileConfig, 39) & "%; height:" & readLineTextFile(fileConfig, 40) & "%; } </style>")
+        If readLineTextFile(fileConfig, 43) Then s.Append(" <style> img { width: " & readLineTextFile(fileConfig, 41) & "%; height:" & readLineTextFile(fileConfig, 42) & "%; } image { width:" & readLineTextFile(fileConfig, 41) & "%; height:" & readLineTextFile(fileConfig, 42) & "%; } body { width:" & readLineTextFile(fileConfig, 39) & "%; height:" & readLineTextFile(fileConfig, 40) & "%; } </style>")
         s.Append(" <meta http-equiv=" & Chr(34) & "X-UA-Compatible" & Chr(34) & " content=" & Chr(34) & "IE=edge" & Chr(34) & " />
                             </head>
                             <body>")
@@ -303,7 +303,7 @@ Module rss
         For Each i In rssNewsItemsList
             For Each ele In i.subElements
                 If ele.elementValue.Contains("width=" & Chr(34) & "1" & Chr(34)) Or ele.elementValue.Contains("height=" & Chr(34) & "1" & Chr(34)) Then
-                    Dim substring As String = ele.elementValue.ToString
+                    Dim substring As String = ele.elementValue
                     substring = ele.elementValue.Replace("width=" & Chr(34) & "1" & Chr(34), "width=" & Chr(34) & "0" & Chr(34))
                     substring = substring.Replace("height=" & Chr(34) & "1" & Chr(34), "height=" & Chr(34) & "0" & Chr(34))
                     ele.elementValue = substring
@@ -365,7 +365,7 @@ Module rss
         End Try
 
         For Each i In tempSONews
-            If i.subElements(0).elementValue.ToString.ToLower.Contains("series organizer") Then rssSONews.Add(i)
+            If i.subElements(0).elementValue.ToLower.Contains("series organizer") Then rssSONews.Add(i)
         Next
 
     End Sub

@@ -130,24 +130,24 @@ Module visuals
             ' The source bitmap is disposed right after a 15x15 copy is made. The copy does not
             ' depend on it, and disposing releases the PNG file.
             Dim images As New Bitmap(themeImages & "11.png")
-            .bt_menuExpand.Image = New Bitmap(CType(images, Image), 15, 15)
+            .bt_menuExpand.Image = New Bitmap(images, 15, 15)
             .bt_menuExpand.Text = ""
             images.Dispose()
             If readLineTextFile(themePath, 29) Then
                 images = New Bitmap(themeImages & "1.png")
-                .bt_addSerie.Image = New Bitmap(CType(images, Image), 15, 15)
+                .bt_addSerie.Image = New Bitmap(images, 15, 15)
                 images.Dispose()
                 images = New Bitmap(themeImages & "2.png")
-                .bt_removeSerie.Image = New Bitmap(CType(images, Image), 15, 15)
+                .bt_removeSerie.Image = New Bitmap(images, 15, 15)
                 images.Dispose()
                 images = New Bitmap(themeImages & "10.png")
-                .bt_updateDb.Image = New Bitmap(CType(images, Image), 15, 15)
+                .bt_updateDb.Image = New Bitmap(images, 15, 15)
                 images.Dispose()
                 images = New Bitmap(themeImages & "3.png")
-                .bt_options.Image = New Bitmap(CType(images, Image), 15, 15)
+                .bt_options.Image = New Bitmap(images, 15, 15)
                 images.Dispose()
                 images = New Bitmap(themeImages & "4.png")
-                .bt_onTop.Image = New Bitmap(CType(images, Image), 15, 15)
+                .bt_onTop.Image = New Bitmap(images, 15, 15)
                 images.Dispose()
             End If
             .bt_addSerie.Text = readLineTextFile(langPath, 1)
@@ -174,25 +174,25 @@ Module visuals
             .lbl_wait.ForeColor = Control.DefaultForeColor
             If readLineTextFile(themePath, 30) Then
                 images = New Bitmap(themeImages & "6.png")
-                .bt_allSeries.Image = New Bitmap(CType(images, Image), 15, 15)
+                .bt_allSeries.Image = New Bitmap(images, 15, 15)
                 images.Dispose()
                 images = New Bitmap(themeImages & "8.png")
-                .bt_toSee.Image = New Bitmap(CType(images, Image), 15, 15)
+                .bt_toSee.Image = New Bitmap(images, 15, 15)
                 images.Dispose()
                 images = New Bitmap(themeImages & "7.png")
-                .bt_archived.Image = New Bitmap(CType(images, Image), 15, 15)
+                .bt_archived.Image = New Bitmap(images, 15, 15)
                 images.Dispose()
                 images = New Bitmap(themeImages & "9.png")
-                .bt_filter.Image = New Bitmap(CType(images, Image), 15, 15)
+                .bt_filter.Image = New Bitmap(images, 15, 15)
                 images.Dispose()
                 images = New Bitmap(themeImages & "12.png")
                 ' Both RSS buttons get their own scaled copy of 12.png, so disposing the source
                 ' afterwards leaves both intact.
-                .bt_topMenu_rss.Image = New Bitmap(CType(images, Image), 15, 15)
-                .bt_topMenu_openRSSNews.Image = New Bitmap(CType(images, Image), 15, 15)
+                .bt_topMenu_rss.Image = New Bitmap(images, 15, 15)
+                .bt_topMenu_openRSSNews.Image = New Bitmap(images, 15, 15)
                 images.Dispose()
                 images = New Bitmap(themeImages & "14.png")
-                .bt_topMenu_discover.Image = New Bitmap(CType(images, Image), 15, 15)
+                .bt_topMenu_discover.Image = New Bitmap(images, 15, 15)
                 images.Dispose()
             End If
             .bt_allSeries.Text = readLineTextFile(langPath, 4)
@@ -469,7 +469,7 @@ Module visuals
                 End If
             Else
                 lb_next.Text = readLineTextFile(langPath, 6) & ": " & readLineTextFile(langPath, 7)
-                If serie.status.ToLower = "ended".ToLower Then
+                If serie.status.ToLower = "ended" Then
                     lb_next.ForeColor = theme_panelSerie_endedColor
                 End If
             End If
@@ -482,7 +482,7 @@ Module visuals
             End If
             ' The ended colour is applied last, so it overrides the colour for an episode airing
             ' today.
-            If serie.status.ToLower = "ended".ToLower Then
+            If serie.status.ToLower = "ended" Then
                 lb_next.ForeColor = theme_panelSerie_endedColor
             End If
             lb_next.Tag = serie.id
@@ -508,11 +508,11 @@ Module visuals
                 If Serie.replaceDateString(tempNext.firstAired) = Serie.replaceDate(Now) Then
                     lb_nextep.ForeColor = theme_panelSerie_todayTextColor
                 End If
-                If serie.status.ToLower = "Ended".ToLower Then
+                If serie.status.ToLower = "ended" Then
                     lb_nextep.ForeColor = theme_panelSerie_endedColor
                 End If
             Else
-                If serie.status.ToLower = "Ended".ToLower Then
+                If serie.status.ToLower = "ended" Then
                     lb_nextep.ForeColor = theme_panelSerie_endedColor
                 End If
                 lb_nextep.Text = readLineTextFile(langPath, 9) & ": " & readLineTextFile(langPath, 8)
@@ -535,7 +535,7 @@ Module visuals
             If Not IsNothing(serie.airsDayOfWeek) Then
                 lb_airs.Text = serie.airsDayOfWeek & " - " & IIf(Not IsNothing(serie.airsTime), serie.airsTime, "")
                 lb_airs.Tag = serie.id
-                If serie.status.ToLower = "Ended".ToLower Then
+                If serie.status.ToLower = "ended" Then
                     lb_airs.ForeColor = theme_panelSerie_endedColor
                 Else
                     If Not IsNothing(tempNext) Then
@@ -745,7 +745,7 @@ Module visuals
                                     .ForeColor = theme_panelSerie_normalTextColor
                                     ' The viewed flag is text, compared case-insensitively with
                                     ' "true"; anything else shows as unwatched.
-                                    If episode.viewed.ToLower = "true".ToLower Then
+                                    If episode.viewed.ToLower = "true" Then
                                         .Checked = True
                                         .CheckState = CheckState.Checked
                                     Else
@@ -929,7 +929,7 @@ Module visuals
                         If serie.actors.Count <> 0 Then
                             frm_main.lbl_actorName.Text = serie.actors(0).name & " " & readLineTextFile(langPath, 81) & ":"
                             frm_main.lbl_actorRole.Text = serie.actors(0).role
-                            If readLineTextFile(fileConfig, 47).tolower = "true".tolower Then
+                            If readLineTextFile(fileConfig, 47).tolower = "true" Then
                                 Try
                                     frm_main.pb_actor.ImageLocation = My.Settings.bannersUrl & "_cache/" & serie.actors(0).image
                                     Threading.Thread.Sleep(300)
@@ -942,7 +942,7 @@ Module visuals
                 End If
 
 
-                If readLineTextFile(fileConfig, 47).tolower = "true".tolower Then
+                If readLineTextFile(fileConfig, 47).tolower = "true" Then
                     ' A click while images are loading cancels the fetch instead of starting
                     ' another, so the next click starts a fresh one. RunWorkerAsync throws if the
                     ' worker is still busy, hence the Try.
@@ -990,8 +990,8 @@ Module visuals
     ''' </summary>
     Public Sub upEp(serie As Serie)
         For Each ep In serie.episodes
-            If ep.viewed.tolower = "false".tolower Then
-                ep.viewed = "true".tolower
+            If ep.viewed.tolower = "false" Then
+                ep.viewed = "true"
                 Exit For
             End If
         Next
@@ -1019,9 +1019,9 @@ Module visuals
                         If ep.airedSeason = selectedSeason And ep.airedEpisodeNumber = selectedEpisode Then
                             If ep.filename <> "" Then
                                 Try
-                                    frm_main.pb_episodeBanner.ImageLocation = My.Settings.bannersUrl & ep.filename.ToString
+                                    frm_main.pb_episodeBanner.ImageLocation = My.Settings.bannersUrl & ep.filename
                                 Catch ex As Exception
-                                    showError("0", "Couldn't load image: " & ep.filename.ToString)
+                                    showError("0", "Couldn't load image: " & ep.filename)
                                 End Try
                             Else
                                 frm_main.pb_episodeBanner.ImageLocation = Nothing
@@ -1148,7 +1148,6 @@ Module visuals
     Public Sub showError(erro As String, ByVal ex As Object)
         If erro = "0" Then
             If TypeOf ex Is Exception Then
-                Dim ex2 As Exception = CType(ex, Exception)
                 writeErrorLog(Now & "- Error: " & erro & vbNewLine & Now & "Exp Message: " & ex.Message & vbNewLine & Now & "Exp details: " & ex.ToString)
                 MsgBox(ex.Message)
             Else
@@ -1158,7 +1157,6 @@ Module visuals
             End If
         Else
             If TypeOf ex Is Exception Then
-                Dim ex2 As Exception = CType(ex, Exception)
                 writeErrorLog(Now & "- Error: " & erro & vbNewLine & Now & "Exp Message: " & ex.Message & vbNewLine & Now & "Exp details: " & ex.ToString)
             Else
                 Dim ex2 As String = CType(ex, String)

@@ -591,7 +591,7 @@ Public Class formMain
             End If
 
             If Not IsNothing(rtb_elementsAndCommands.Text) Then
-                writeLineTextFile(editSerieConfig.serieConfigFile, 6, rtb_elementsAndCommands.Text.ToString.Replace(vbLf, ""))
+                writeLineTextFile(editSerieConfig.serieConfigFile, 6, rtb_elementsAndCommands.Text.Replace(vbLf, ""))
             Else
                 writeLineTextFile(editSerieConfig.serieConfigFile, 6, "")
             End If
@@ -603,7 +603,7 @@ Public Class formMain
             End If
 
             If Not IsNothing(rtb_attributesAndCommands.Text) Then
-                writeLineTextFile(editSerieConfig.serieConfigFile, 9, rtb_attributesAndCommands.Text.ToString.Replace(vbLf, ""))
+                writeLineTextFile(editSerieConfig.serieConfigFile, 9, rtb_attributesAndCommands.Text.Replace(vbLf, ""))
             Else
                 writeLineTextFile(editSerieConfig.serieConfigFile, 9, "")
             End If

@@ -15,7 +15,7 @@ Public Class formOptions
         ' Length of the themes folder path, so the Substring below keeps only the folder name,
         ' e.g. "C:\App\data\themes\Dark" minus 19 characters gives "Dark". A startup path longer
         ' than 255 characters overflows the Byte and throws. Mono puts a "/" before the folder name.
-        Dim pathChars As Byte = (Application.StartupPath & "\data\themes\").ToString.Length
+        Dim pathChars As Byte = (Application.StartupPath & "\data\themes\").Length
         For Each di As String In System.IO.Directory.GetDirectories(Application.StartupPath & "\data\themes\")
             cb_theme.Items.Add(di.Substring(pathChars).TrimStart("/"c))
         Next di
@@ -48,7 +48,7 @@ Public Class formOptions
         ckb_seeUpdatedSeries.ForeColor = flpFiltersTextColor
         ' Compared in lower case, so "True" and "TRUE" also count. Any other value, including an
         ' empty line, leaves the box unchecked.
-        If readLineTextFile(fileConfig, 26).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 26).ToLower = "true" Then
             ckb_seeUpdatedSeries.Checked = True
         Else
             ckb_seeUpdatedSeries.Checked = False
@@ -57,7 +57,7 @@ Public Class formOptions
         ckb_rssActive.Text = readLineTextFile(langPath, 64)
         ckb_rssActive.BackColor = tab_button_NormalColor
         ckb_rssActive.ForeColor = flpFiltersTextColor
-        If readLineTextFile(fileConfig, 27).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 27).ToLower = "true" Then
             ckb_rssActive.Checked = True
             pnl_rssOptions.Enabled = True
         Else
@@ -93,7 +93,7 @@ Public Class formOptions
         ckb_rssNewsActive.BackColor = tab_button_NormalColor
         ckb_rssNewsActive.ForeColor = flpFiltersTextColor
         ' Same as the feed above: the handler fires before the update-time box is filled.
-        If readLineTextFile(fileConfig, 31).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 31).ToLower = "true" Then
             ckb_rssNewsActive.Checked = True
             pnl_rssNews.Enabled = True
         Else

@@ -114,7 +114,7 @@ Module rss
                                                 Dim attributeRss As New attributesAndCommands
                                                 If elementAttri.Name = attributeTag.attributeId Then
                                                     attributeRss.attributeId = elementAttri.Name
-                                                    attributeRss.attributeValue = elementAttri.Value.ToString
+                                                    attributeRss.attributeValue = elementAttri.Value
                                                     rssItemElement.subAttributes.Add(attributeRss)
                                                     If keyword.showRssNotification = True Then
                                                         playSoundNoti = True
@@ -122,7 +122,7 @@ Module rss
                                                     If Not IsNothing(attributeTag.commandDownload) And attributeTag.commandDownload <> "" Then
                                                         Try
                                                             Using webClientDownload As New Net.WebClient()
-                                                                webClientDownload.DownloadFile(elementAttri.Value.ToString, attributeTag.commandDownload)
+                                                                webClientDownload.DownloadFile(elementAttri.Value, attributeTag.commandDownload)
                                                             End Using
                                                         Catch ex As Exception
                                                             showError("FAiled download file in Rss attri", ex)
@@ -131,7 +131,7 @@ Module rss
                                                     If Not IsNothing(attributeTag.commandRun) And attributeTag.commandRun <> "" Then
                                                         Try
                                                             If attributeTag.commandRun = "$value" Then
-                                                                startFeedLink(elementAttri.Value.ToString)
+                                                                startFeedLink(elementAttri.Value)
                                                             Else
                                                                 Process.Start(attributeTag.commandRun)
                                                             End If
@@ -243,14 +243,14 @@ Module rss
         End If
         Dim sb As New Text.StringBuilder
         If CBool(readLineTextFile(fileConfig, 43)) Then
-            sb.Append("<style> img { width:" & readLineTextFile(fileConfig, 41).ToString & "%; height:" & readLineTextFile(fileConfig, 42).ToString & "%; } " _
+            sb.Append("<style> img { width:" & readLineTextFile(fileConfig, 41) & "%; height:" & readLineTextFile(fileConfig, 42) & "%; } " _
           & "image { width:" & readLineTextFile(fileConfig, 41) & "%; height:" & readLineTextFile(fileConfig, 42) & "%; } " _
           & "body { width:" & readLineTextFile(fileConfig, 39) & "%; height:" & readLineTextFile(fileConfig, 40) & "%; } </style> <body> ")
         End If
         For Each item As rssItem In rssNewsItemsList
             For Each subItem As elementsAndCommands In item.subElements
                 If subItem.elementValue.Contains("width=""1""") Or subItem.elementValue.Contains("height=""1""") Then
-                    Dim changeSize As String = subItem.elementValue.ToString
+                    Dim changeSize As String = subItem.elementValue
                     changeSize = subItem.elementValue.Replace("width=""1""", "width=""0""")
                     changeSize = changeSize.Replace("height=""1""", "height=""0""")
                     subItem.elementValue = changeSize

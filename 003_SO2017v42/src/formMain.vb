@@ -404,7 +404,7 @@ Public Class formMain
     ''' shown instead.
     ''' </summary>
     Private Sub pb_seriesDetailsBanner_Click() Handles pb_seriesDetailsBanner.Click
-        If selectedSerieId <> "" And readLineTextFile(fileConfig, 47).ToLower = "true".ToLower Then
+        If selectedSerieId <> "" And readLineTextFile(fileConfig, 47).ToLower = "true" Then
             If selectedSerieBanners.Count <> 0 Then
                 If Not IsNothing(selectedSerieBanners) Then
                     If Not IsNothing(pb_seriesDetailsBanner.ImageLocation) Then
@@ -412,7 +412,7 @@ Public Class formMain
                         For i As Byte = 0 To selectedSerieBanners.Count - 1
                             ' Matching ignores case and treats every entry as a path relative to
                             ' the banners base url.
-                            If pb_seriesDetailsBanner.ImageLocation.ToString.ToLower = (My.Settings.bannersUrl & selectedSerieBanners(i).ToLower).ToLower Then
+                            If pb_seriesDetailsBanner.ImageLocation.ToLower = (My.Settings.bannersUrl & selectedSerieBanners(i).ToLower).ToLower Then
                                 tmpNumber = i + 1
                             End If
                         Next
@@ -454,7 +454,7 @@ Public Class formMain
                         End If
                     Next
                     If tmnNumber = thisSerie.actors.Count Then tmnNumber = 0
-                    If readLineTextFile(fileConfig, 47).ToLower = "true".ToLower Then
+                    If readLineTextFile(fileConfig, 47).ToLower = "true" Then
                         Try
                             pb_actor.ImageLocation = My.Settings.bannersUrl & thisSerie.actors(tmnNumber).image
                         Catch
@@ -471,13 +471,13 @@ Public Class formMain
     ''' season list or when online pictures are off.
     ''' </summary>
     Private Sub pb_seriesDetailsSeason_Click() Handles pb_seriesDetailsSeason.Click
-        If selectedSerieId <> "" And readLineTextFile(fileConfig, 47).ToLower = "true".ToLower Then
+        If selectedSerieId <> "" And readLineTextFile(fileConfig, 47).ToLower = "true" Then
             If selectedSerieSeasons.Count <> 0 Then
                 If Not IsNothing(selectedSerieSeasons) Then
                     If Not IsNothing(pb_seriesDetailsSeason.ImageLocation) Then
                         Dim tmpNumber As Byte = 0
                         For i As Byte = 0 To selectedSerieSeasons.Count - 1
-                            If pb_seriesDetailsSeason.ImageLocation.ToString.ToLower = (My.Settings.bannersUrl & selectedSerieSeasons(i).ToLower).ToLower Then
+                            If pb_seriesDetailsSeason.ImageLocation.ToLower = (My.Settings.bannersUrl & selectedSerieSeasons(i).ToLower).ToLower Then
                                 tmpNumber = i + 1
                             End If
                         Next
@@ -605,7 +605,7 @@ Public Class formMain
             End If
 
             If Not IsNothing(rtb_elementsAndCommands.Text) Then
-                writeLineTextFile(thisConfig.serieConfigFile, 6, rtb_elementsAndCommands.Text.ToString.Replace(vbLf, ""))
+                writeLineTextFile(thisConfig.serieConfigFile, 6, rtb_elementsAndCommands.Text.Replace(vbLf, ""))
             Else
                 writeLineTextFile(thisConfig.serieConfigFile, 6, "")
             End If
@@ -617,7 +617,7 @@ Public Class formMain
                 writeLineTextFile(thisConfig.serieConfigFile, 8, "")
             End If
             If Not IsNothing(rtb_attributesAndCommands.Text) Then
-                writeLineTextFile(thisConfig.serieConfigFile, 9, rtb_attributesAndCommands.Text.ToString.Replace(vbLf, ""))
+                writeLineTextFile(thisConfig.serieConfigFile, 9, rtb_attributesAndCommands.Text.Replace(vbLf, ""))
             Else
                 writeLineTextFile(thisConfig.serieConfigFile, 9, "")
             End If
@@ -767,10 +767,10 @@ Public Class formMain
         If CLng(thisHour) > CLng(lastUpdate) Then
 
             lastUpdate = thisHour
-            If readLineTextFile(fileConfig, 44).Split(";")(0).ToLower = "True".ToLower And updating <> True Then
+            If readLineTextFile(fileConfig, 44).Split(";")(0).ToLower = "true" And updating <> True Then
                 ' "%H" gives the hour 0–23 with no leading zero, so the stored hour must be
                 ' written as "3", not "03".
-                If Format(Now, "%H").ToString = readLineTextFile(fileConfig, 44).Split(";")(1).ToString Then
+                If Format(Now, "%H") = readLineTextFile(fileConfig, 44).Split(";")(1) Then
                     flp_showHide.Hide()
                     flp_rightSide.Hide()
                     panel_wait.Show()
@@ -780,7 +780,7 @@ Public Class formMain
 
             ' With "%H" the midnight hour reads "0", so the list is redrawn on the first tick of a
             ' new day.
-            If Format(Now, "%H").ToString = "24" Or Format(Now, "%H").ToString = "0" Then
+            If Format(Now, "%H") = "24" Or Format(Now, "%H") = "0" Then
                 panel_wait.Show()
                 flp_showHide.Visible = False
                 If Not bWorker_drawSeriesList.IsBusy Then bWorker_drawSeriesList.RunWorkerAsync()
@@ -794,9 +794,9 @@ Public Class formMain
     ''' </summary>
     Public Function replaceDate(data As Date) As Integer
         Dim needToReplace As String = Format(data, "yyyy/MM/dd")
-        If needToReplace.Contains("-") Then needToReplace = needToReplace.ToString.Replace("-", "")
-        If needToReplace.Contains("/") Then needToReplace = needToReplace.ToString.Replace("/", "")
-        If needToReplace.Contains(".") Then needToReplace = needToReplace.ToString.Replace(".", "")
+        If needToReplace.Contains("-") Then needToReplace = needToReplace.Replace("-", "")
+        If needToReplace.Contains("/") Then needToReplace = needToReplace.Replace("/", "")
+        If needToReplace.Contains(".") Then needToReplace = needToReplace.Replace(".", "")
         Return CInt(needToReplace)
     End Function
     ''' <summary>

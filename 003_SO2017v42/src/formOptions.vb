@@ -24,7 +24,7 @@ Public Class formOptions
         cb_theme.Items.Clear()
 
         ' Mono puts a "/" before the folder name.
-        Dim startIndex As Byte = (Application.StartupPath & "\data\themes\").ToString.Length
+        Dim startIndex As Byte = (Application.StartupPath & "\data\themes\").Length
         For Each folderTheme As String In IO.Directory.GetDirectories(Application.StartupPath & "\data\themes\")
             cb_theme.Items.Add(folderTheme.Substring(startIndex).TrimStart("/"c))
         Next
@@ -92,7 +92,7 @@ Public Class formOptions
         For hour As Integer = 1 To 24
             cb_updateHours.Items.Add(hour.ToString)
         Next
-        If readLineTextFile(visuals.fileConfig, 44).Split(";")(0).ToLower = "True".ToLower Then
+        If readLineTextFile(visuals.fileConfig, 44).Split(";")(0).ToLower = "true" Then
             ckb_updateHours.Checked = True
         Else
             ckb_updateHours.Checked = False
@@ -100,14 +100,14 @@ Public Class formOptions
 
         ' The hours are added as the strings "1" to "24", so the stored hour only selects an item
         ' when it is one of those exact strings.
-        cb_updateHours.SelectedItem = readLineTextFile(visuals.fileConfig, 44).Split(";")(1).ToString
+        cb_updateHours.SelectedItem = readLineTextFile(visuals.fileConfig, 44).Split(";")(1)
 
         'SEE UPDATED SERIES AS DEFAULT
         ckb_seeUpdatedSeries.Text = readLineTextFile(visuals.langPath, 48)
         ckb_seeUpdatedSeries.BackColor = visuals.leftSideNormalColor
         ckb_seeUpdatedSeries.ForeColor = visuals.flpFiltersTextColor
 
-        If readLineTextFile(visuals.fileConfig, 26).ToLower = "true".ToLower Then
+        If readLineTextFile(visuals.fileConfig, 26).ToLower = "true" Then
             ckb_seeUpdatedSeries.Checked = True
         Else
             ckb_seeUpdatedSeries.Checked = False
@@ -119,7 +119,7 @@ Public Class formOptions
         ckb_minimizeToTray.BackColor = visuals.leftSideNormalColor
         ckb_minimizeToTray.ForeColor = visuals.flpFiltersTextColor
 
-        If readLineTextFile(visuals.fileConfig, 45).ToLower = "true".ToLower Then
+        If readLineTextFile(visuals.fileConfig, 45).ToLower = "true" Then
             ckb_minimizeToTray.Checked = True
         Else
             ckb_minimizeToTray.Checked = False
@@ -130,7 +130,7 @@ Public Class formOptions
         ckb_getInternetImg.BackColor = visuals.leftSideNormalColor
         ckb_getInternetImg.ForeColor = visuals.flpFiltersTextColor
 
-        If readLineTextFile(visuals.fileConfig, 47).ToLower = "true".ToLower Then
+        If readLineTextFile(visuals.fileConfig, 47).ToLower = "true" Then
             ckb_getInternetImg.Checked = True
         Else
             ckb_getInternetImg.Checked = False
@@ -141,7 +141,7 @@ Public Class formOptions
         ckb_changeImages.BackColor = visuals.leftSideNormalColor
         ckb_changeImages.ForeColor = visuals.flpFiltersTextColor
 
-        If readLineTextFile(visuals.fileConfig, 48).ToLower = "true".ToLower Then
+        If readLineTextFile(visuals.fileConfig, 48).ToLower = "true" Then
             ckb_changeImages.Checked = True
         Else
             ckb_changeImages.Checked = False
@@ -154,7 +154,7 @@ Public Class formOptions
 
         ' The panel's enabled state follows the checkbox both here and in
         ' cb_rssActive_CheckedChanged.
-        If readLineTextFile(visuals.fileConfig, 27).ToLower = "true".ToLower Then
+        If readLineTextFile(visuals.fileConfig, 27).ToLower = "true" Then
             ckb_rssActive.Checked = True
             pnl_rssOptions.Enabled = True
         Else
@@ -192,7 +192,7 @@ Public Class formOptions
         ckb_rssNewsActive.BackColor = visuals.tab_button_NormalColor
         ckb_rssNewsActive.ForeColor = visuals.flpFiltersTextColor
 
-        If readLineTextFile(visuals.fileConfig, 31).ToLower = "true".ToLower Then
+        If readLineTextFile(visuals.fileConfig, 31).ToLower = "true" Then
             ckb_rssNewsActive.Checked = True
 
             pnl_rssNews.Enabled = True
@@ -245,7 +245,7 @@ Public Class formOptions
 
     Private Sub ckb_updateHours_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_updateHours.CheckedChanged
 
-        Dim hourSelected As String = readLineTextFile(visuals.fileConfig, 44).Split(";")(1).ToString
+        Dim hourSelected As String = readLineTextFile(visuals.fileConfig, 44).Split(";")(1)
 
         If Not loading Then
             writeLineTextFile(visuals.fileConfig, 44, sender.checked.ToString.ToLower & ";" & hourSelected)
@@ -255,7 +255,7 @@ Public Class formOptions
 
     Private Sub cb_updateHours_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cb_updateHours.SelectedIndexChanged
         If Not loading Then
-            writeLineTextFile(visuals.fileConfig, CByte(44), ckb_updateHours.Checked.ToString.ToLower & ";" & cb_updateHours.SelectedItem.ToString)
+            writeLineTextFile(visuals.fileConfig, 44, ckb_updateHours.Checked.ToString.ToLower & ";" & cb_updateHours.SelectedItem.ToString)
         End If
     End Sub
 

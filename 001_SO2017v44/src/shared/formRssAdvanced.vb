@@ -35,12 +35,12 @@ Public Class formRssAdvanced
                 If Not IsNothing(tb_notKeywordsRss.Text) Then fileCommand.writeLineTextFile(configFile.serieConfigFile, 5, tb_notKeywordsRss.Text) Else fileCommand.writeLineTextFile(configFile.serieConfigFile, 5, "")
                 ' Removing line feeds keeps the multi-line block on one file line, so "[link]" LF
                 ' "[details]" becomes "[link][details]".
-                If Not IsNothing(rtb_elementsAndCommands.Text) Then fileCommand.writeLineTextFile(configFile.serieConfigFile, 6, rtb_elementsAndCommands.Text.ToString.Replace(vbLf, "")) Else fileCommand.writeLineTextFile(configFile.serieConfigFile, 6, "")
+                If Not IsNothing(rtb_elementsAndCommands.Text) Then fileCommand.writeLineTextFile(configFile.serieConfigFile, 6, rtb_elementsAndCommands.Text.Replace(vbLf, "")) Else fileCommand.writeLineTextFile(configFile.serieConfigFile, 6, "")
 
                 'RSS attributes
                 fileCommand.writeLineTextFile(configFile.serieConfigFile, 7, ckb_attributesRss.Checked.ToString)
                 If Not IsNothing(tb_attributeToMatch.Text) Then fileCommand.writeLineTextFile(configFile.serieConfigFile, 8, tb_attributeToMatch.Text) Else fileCommand.writeLineTextFile(configFile.serieConfigFile, 8, "")
-                If Not IsNothing(rtb_attributesAndCommands.Text) Then fileCommand.writeLineTextFile(configFile.serieConfigFile, 9, rtb_attributesAndCommands.Text.ToString.Replace(vbLf, "")) Else fileCommand.writeLineTextFile(configFile.serieConfigFile, 9, "")
+                If Not IsNothing(rtb_attributesAndCommands.Text) Then fileCommand.writeLineTextFile(configFile.serieConfigFile, 9, rtb_attributesAndCommands.Text.Replace(vbLf, "")) Else fileCommand.writeLineTextFile(configFile.serieConfigFile, 9, "")
 
                 'RSS NameSpace
                 If Not IsNothing(tb_rssNameSpace.Text) Then fileCommand.writeLineTextFile(configFile.serieConfigFile, 10, tb_rssNameSpace.Text) Else fileCommand.writeLineTextFile(configFile.serieConfigFile, 10, "")
