@@ -134,9 +134,7 @@ Module api_theMovieDb
             Dim Response As Byte() = client.DownloadData(query)
 
             Dim getData As JObject = JObject.Parse(Encoding.UTF8.GetString(Response))
-            Dim arrayOfResults As New Object
-
-            arrayOfResults = getData.SelectToken("genres")
+            Dim arrayOfResults As Object = getData.SelectToken("genres")
 
             For Each genre As JObject In arrayOfResults
 
@@ -193,8 +191,7 @@ Module api_theMovieDb
                     Dim getData As JObject = JObject.Parse(Encoding.UTF8.GetString(Response))
                     pageMax = getData.SelectToken("total_pages")
 
-                    Dim arrayOfResults As New Object
-                    arrayOfResults = getData.SelectToken("results")
+                    Dim arrayOfResults As Object = getData.SelectToken("results")
 
                     For Each serie As JObject In arrayOfResults
 
@@ -475,9 +472,7 @@ Module api_theMovieDb
             Dim Response As Byte() = client.DownloadData(query)
 
             Dim getData As JObject = JObject.Parse(Encoding.UTF8.GetString(Response))
-            Dim arrayOfResults As New Object
-
-            arrayOfResults = getData.SelectToken("results")
+            Dim arrayOfResults As Object = getData.SelectToken("results")
 
             For Each trailerdata As JObject In arrayOfResults
 

@@ -17,11 +17,8 @@ Public Class frm_serieConfig
 
         Next
 
-        Dim serie As Serie
-        Dim serieconfig As New serieConfig
-        serie = getSerie(selectedSerieId)
-
-        serieconfig = getSerieConfig(selectedSerieId)
+        Dim serie As Serie = getSerie(selectedSerieId)
+        Dim serieconfig As serieConfig = getSerieConfig(selectedSerieId)
 
         'Load Values
 
@@ -118,8 +115,7 @@ Public Class frm_serieConfig
     End Sub
 
     Private Sub lbl_SaveSerieRSS_Click(sender As Object, e As EventArgs) Handles lbl_SaveSerieRSS.Click
-        Dim serieconfig As New serieConfig
-        serieconfig = getSerieConfig(selectedSerieId)
+        Dim serieconfig As serieConfig = getSerieConfig(selectedSerieId)
 
         If Not IsNothing(tb_elementToMatch.Text) Then
             writeLineTextFile(serieconfig.serieConfigFile, 3, tb_elementToMatch.Text)
@@ -189,8 +185,7 @@ Public Class frm_serieConfig
     Private Sub ckb_serieArchived_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_serieArchived.CheckedChanged
         ' No series file is written when selectedSerieId is 0.
         If selectedSerieId <> 0 Then
-            Dim serie As New Serie
-            serie = getSerie(selectedSerieId)
+            Dim serie As Serie = getSerie(selectedSerieId)
 
             If sender.checked = True Then
                 serie.arquived = "true"
@@ -209,8 +204,7 @@ Public Class frm_serieConfig
 
     Private Sub ckb_followRss_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_followRss.CheckedChanged
         If selectedSerieId <> 0 Then
-            Dim serieconfig As New serieConfig
-            serieconfig = getSerieConfig(selectedSerieId)
+            Dim serieconfig As serieConfig = getSerieConfig(selectedSerieId)
 
             ' Enabling the panel follows the checkbox, so RSS fields are editable only while the
             ' series is followed.
@@ -226,8 +220,7 @@ Public Class frm_serieConfig
 
     Private Sub ckb_showRssNotification_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_showRssNotification.CheckedChanged
         If selectedSerieId <> 0 Then
-            Dim serieconfig As New serieConfig
-            serieconfig = getSerieConfig(selectedSerieId)
+            Dim serieconfig As serieConfig = getSerieConfig(selectedSerieId)
             If sender.checked = True Then
                 writeLineTextFile(serieconfig.serieConfigFile, 2, "true")
             Else
@@ -245,8 +238,7 @@ Public Class frm_serieConfig
 
     Private Sub lbl_editSeriePath_Click(sender As Object, e As EventArgs) Handles lbl_editSeriePath.Click
         If selectedSerieId <> "" Then
-            Dim serie As New Serie
-            serie = getSerie(selectedSerieId)
+            Dim serie As Serie = getSerie(selectedSerieId)
 
             Dim fd As New FolderBrowserDialog
             If fd.ShowDialog() = DialogResult.OK Then
@@ -259,9 +251,7 @@ Public Class frm_serieConfig
 
     Private Sub lbl_editLink1_Click(sender As Object, e As EventArgs) Handles lbl_editLink1.Click
         If selectedSerieId <> "" Then
-            Dim serie As New Serie
-
-            serie = getSerie(selectedSerieId)
+            Dim serie As Serie = getSerie(selectedSerieId)
 
             Dim tempURL As String = InputBox(readLineTextFile(Application.StartupPath + "\data\lang\" & readLineTextFile(Application.StartupPath + "\data\SO2017.cfg", 1) & ".txt", 33), "Link1", serie.userLink1)
 
@@ -294,9 +284,7 @@ Public Class frm_serieConfig
 
     Private Sub lbl_editLink2_Click(sender As Object, e As EventArgs) Handles lbl_editLink2.Click
         If selectedSerieId <> "" Then
-            Dim serie As New Serie
-
-            serie = getSerie(selectedSerieId)
+            Dim serie As Serie = getSerie(selectedSerieId)
 
             Dim tempURL As String = InputBox(readLineTextFile(Application.StartupPath + "\data\lang\" & readLineTextFile(Application.StartupPath + "\data\SO2017.cfg", 1) & ".txt", 33), "Link2", serie.userLink2)
 

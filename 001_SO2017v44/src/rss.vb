@@ -303,8 +303,7 @@ Module rss
         For Each i In rssNewsItemsList
             For Each ele In i.subElements
                 If ele.elementValue.Contains("width=" & Chr(34) & "1" & Chr(34)) Or ele.elementValue.Contains("height=" & Chr(34) & "1" & Chr(34)) Then
-                    Dim substring As String = ele.elementValue
-                    substring = ele.elementValue.Replace("width=" & Chr(34) & "1" & Chr(34), "width=" & Chr(34) & "0" & Chr(34))
+                    Dim substring As String = ele.elementValue.Replace("width=" & Chr(34) & "1" & Chr(34), "width=" & Chr(34) & "0" & Chr(34))
                     substring = substring.Replace("height=" & Chr(34) & "1" & Chr(34), "height=" & Chr(34) & "0" & Chr(34))
                     ele.elementValue = substring
                 End If

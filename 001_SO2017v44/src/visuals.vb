@@ -346,7 +346,6 @@ Module visuals
                     ' stripping "bt_season", so this prefix must match there.
                     .Name = "bt_season" & lastSeason
                     .Tag = selectedSerieId
-                    .Tag = selectedSerieId
                     .FlatStyle = FlatStyle.Flat
                     .ForeColor = theme_middleView_bt_textColor
                     .BackColor = theme_middleView_bt_backColor
@@ -456,8 +455,7 @@ Module visuals
             lb_next.Tag = serie.id
 
             Dim tempTosee = serie.toSee(serie)
-            Dim tempNext As New Episode
-            tempNext = serie.getNextEp(serie)
+            Dim tempNext As Episode = serie.getNextEp(serie)
 
             If Not IsNothing(tempTosee) Then
                 ' Season 0 is skipped here, so a next unwatched special leaves this label empty.

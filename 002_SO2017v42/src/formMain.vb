@@ -226,8 +226,7 @@ Public Class formMain
         'Sets the fields for the rss page
         If tab_seriesExpanded.SelectedIndex = 3 And selectedSerieId <> "" Then
             Dim selectedSerie As Serie = getSerie(selectedSerieId)
-            Dim selectedSerieConfig As New serieConfig
-            selectedSerieConfig = getSerieConfig(selectedSerieId)
+            Dim selectedSerieConfig As serieConfig = getSerieConfig(selectedSerieId)
 
             'Load's lates values in the serieConfig file
 
@@ -295,8 +294,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serie, if exists, populated with the choosedSerie From Db
-            Dim editSerie As New Serie
-            editSerie = getSerie(selectedSerieId)
+            Dim editSerie As Serie = getSerie(selectedSerieId)
 
             'Gets InputBox value
             Dim link1 As String = InputBox(readLineTextFile(Application.StartupPath + "\data\lang\" + readLineTextFile(Application.StartupPath + "\data\SO2017.cfg", 1) + ".txt", 33), "Link1", editSerie.userLink1)
@@ -332,8 +330,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serie, if exists, populated with the choosedSerie From Db
-            Dim editSerie As New Serie
-            editSerie = getSerie(selectedSerieId)
+            Dim editSerie As Serie = getSerie(selectedSerieId)
 
             'Gets InputBox value
             Dim link2 As String = InputBox(readLineTextFile(Application.StartupPath + "\data\lang\" + readLineTextFile(Application.StartupPath + "\data\SO2017.cfg", 1) + ".txt", 33), "Link2", editSerie.userLink2)
@@ -368,8 +365,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serie, if exists, populated with the choosedSerie From Db
-            Dim browseToSerie As New Serie
-            browseToSerie = getSerie(selectedSerieId)
+            Dim browseToSerie As Serie = getSerie(selectedSerieId)
 
             If browseToSerie.userLink1 <> "" Then
                 Try
@@ -392,8 +388,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serie, if exists, populated with the choosedSerie From Db
-            Dim browseToSerie As New Serie
-            browseToSerie = getSerie(selectedSerieId)
+            Dim browseToSerie As Serie = getSerie(selectedSerieId)
 
             If browseToSerie.userLink2 <> "" Then
                 Try
@@ -416,8 +411,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serie, if exists, populated with the choosedSerie From Db
-            Dim selectedSerie As New Serie
-            selectedSerie = getSerie(selectedSerieId)
+            Dim selectedSerie As Serie = getSerie(selectedSerieId)
 
             'Opens select Folder Dialog
             Dim folderDialog As FolderBrowserDialog = New FolderBrowserDialog
@@ -441,8 +435,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serie, if exists, populated with the choosedSerie From Db
-            Dim selectedSerie As New Serie
-            selectedSerie = getSerie(selectedSerieId)
+            Dim selectedSerie As Serie = getSerie(selectedSerieId)
 
             'Opens serie folder
             If selectedSerie.seriesPath <> "" Then
@@ -460,8 +453,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serie, if exists, populated with the choosedSerie From Db
-            Dim browseToSerie As New Serie
-            browseToSerie = getSerie(selectedSerieId)
+            Dim browseToSerie As Serie = getSerie(selectedSerieId)
 
             If browseToSerie.imdbId <> "" Then
                 Try
@@ -481,8 +473,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serie, if exists, populated with the choosedSerie From Db
-            Dim editSerie As New Serie
-            editSerie = getSerie(selectedSerieId)
+            Dim editSerie As Serie = getSerie(selectedSerieId)
 
             'Gets Value of checkBox
             If sender.checked = True Then
@@ -505,8 +496,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serieConfig, if exists, populated with the choosed Serie Config From Db
-            Dim editSerieConfig As New serieConfig
-            editSerieConfig = getSerieConfig(selectedSerieId)
+            Dim editSerieConfig As serieConfig = getSerieConfig(selectedSerieId)
 
             'Gets Value of checkBox
             If sender.checked = True Then
@@ -526,8 +516,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serieConfig, if exists, populated with the choosed Serie Config From Db
-            Dim editSerieConfig As New serieConfig
-            editSerieConfig = getSerieConfig(selectedSerieId)
+            Dim editSerieConfig As serieConfig = getSerieConfig(selectedSerieId)
 
             'Gets Value of checkBox
             If sender.checked = True Then
@@ -544,8 +533,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serieConfig, if exists, populated with the choosed Serie Config From Db
-            Dim editSerieConfig As New serieConfig
-            editSerieConfig = getSerieConfig(selectedSerieId)
+            Dim editSerieConfig As serieConfig = getSerieConfig(selectedSerieId)
 
             'Gets Value of checkBox
             If sender.checked = True Then
@@ -568,8 +556,7 @@ Public Class formMain
         If selectedSerieId <> "" Then
 
             'Create a serieConfig, if exists, populated with the choosed Serie Config From Db
-            Dim editSerieConfig As New serieConfig
-            editSerieConfig = getSerieConfig(selectedSerieId)
+            Dim editSerieConfig As serieConfig = getSerieConfig(selectedSerieId)
 
             'Gets values from txtboxes and witres to file
             If Not IsNothing(tb_elementToMatch.Text) Then
@@ -621,8 +608,7 @@ Public Class formMain
             End If
 
             'Show a simple messagebox with a predefined complitionText
-            Dim writtenToSerieXml As String = readLineTextFile(langPath, 67)
-            MsgBox(writtenToSerieXml)
+            MsgBox(readLineTextFile(langPath, 67))
         End If
     End Sub
 
@@ -650,11 +636,10 @@ Public Class formMain
             ElseIf sender.name = "rtb_episodeComments" And selectedSerieId <> "" And selectedEpisode <> "" And selectedSeason <> "" Then
 
                 Dim editSerie As Serie = getSerie(selectedSerieId)
-                Dim editEpisode As New Episode
                 ' The episode fetched here is used only for its id. The edit goes onto the
                 ' matching episode inside editSerie, because that object is what writeSerieToXml
                 ' saves.
-                editEpisode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
+                Dim editEpisode As Episode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
 
                 ' A write and reload happen for each episode whose id matches, so duplicate ids
                 ' cause repeated saves.
@@ -678,8 +663,7 @@ Public Class formMain
         If selectedSerieId <> "" And selectedEpisode <> "" And selectedSeason <> "" Then
 
             'Create a episode, if exists, populated with the choosed Episode From Db
-            Dim browseToEpisode As New Episode
-            browseToEpisode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
+            Dim browseToEpisode As Episode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
 
             If Not IsNothing(browseToEpisode) Then
                 If browseToEpisode.imdbId <> "" Then
@@ -700,8 +684,7 @@ Public Class formMain
         If selectedSerieId <> "" And selectedEpisode <> "" And selectedSeason <> "" Then
 
             'Create a episode, if exists, populated with the choosed Episode From Db
-            Dim pathEpisode As New Episode
-            pathEpisode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
+            Dim pathEpisode As Episode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
 
             'Opens select Folder Dialog
             Dim folderDialog As FolderBrowserDialog = New FolderBrowserDialog
@@ -735,8 +718,7 @@ Public Class formMain
         If selectedSerieId <> "" And selectedEpisode <> "" And selectedSeason <> "" Then
 
             'Create a episode, if exists, populated with the choosed Episode From Db
-            Dim pathEpisode As New Episode
-            pathEpisode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
+            Dim pathEpisode As Episode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
 
             'Opens serie folder
             If pathEpisode.filePath <> "" Then

@@ -5,22 +5,19 @@ Module rss
     Public rssItemsList As New List(Of rssItem)
     Public rssNewsItemsList As New List(Of rssItem)
     Private Function verifyIdentifier(identifierText As String, listOfKeys As String, listOfNoKeys As String) As Boolean
-        Dim b As Boolean
         Dim valido As Boolean = False
         Dim ListKeys() As String = listOfKeys.Split(";")
         For Each ElementKey As String In ListKeys
             If identifierText.ToLower.Contains(ElementKey.ToLower) Then
                 valido = True
             Else
-                b = False
-                Return b
+                Return False
             End If
         Next
         Dim listNots() As String = listOfNoKeys.Split(";")
         For Each element As String In listNots
             If identifierText.ToLower.Contains(element.ToLower) And element <> "" Then
-                b = False
-                Return b
+                Return False
             Else
                 valido = True
             End If
@@ -250,8 +247,7 @@ Module rss
         For Each item As rssItem In rssNewsItemsList
             For Each subItem As elementsAndCommands In item.subElements
                 If subItem.elementValue.Contains("width=""1""") Or subItem.elementValue.Contains("height=""1""") Then
-                    Dim changeSize As String = subItem.elementValue
-                    changeSize = subItem.elementValue.Replace("width=""1""", "width=""0""")
+                    Dim changeSize As String = subItem.elementValue.Replace("width=""1""", "width=""0""")
                     changeSize = changeSize.Replace("height=""1""", "height=""0""")
                     subItem.elementValue = changeSize
                 End If

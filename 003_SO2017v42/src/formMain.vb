@@ -208,8 +208,7 @@ Public Class formMain
             Dim thisSerie As Serie = getSerie(selectedSerieId)
 
             'serie config
-            Dim thisConfig As New serieConfig
-            thisConfig = getSerieConfig(selectedSerieId)
+            Dim thisConfig As serieConfig = getSerieConfig(selectedSerieId)
 
             'serie config
             'archieved
@@ -268,8 +267,7 @@ Public Class formMain
     End Sub
     Private Sub bt_editLink1_Click(sender As Object, e As EventArgs) Handles bt_editLink1.Click
         If selectedSerieId <> "" Then
-            Dim thisSerie As New Serie
-            thisSerie = getSerie(selectedSerieId)
+            Dim thisSerie As Serie = getSerie(selectedSerieId)
 
             Dim link As String = InputBox(readLineTextFile(Application.StartupPath & "\data\lang\" & readLineTextFile(Application.StartupPath & "\data\SO2017.cfg", 1) & ".txt", 33), "Link1", thisSerie.userLink1)
             ' InputBox returns "" on Cancel. Cancel therefore keeps an existing link and only
@@ -294,8 +292,7 @@ Public Class formMain
     End Sub
     Private Sub bt_editLink2_Click(sender As Object, e As EventArgs) Handles bt_editLink2.Click
         If selectedSerieId <> "" Then
-            Dim thisSerie As New Serie
-            thisSerie = getSerie(selectedSerieId)
+            Dim thisSerie As Serie = getSerie(selectedSerieId)
             ' Same prompt and rules as bt_editLink1_Click, for the second link.
             Dim link As String = InputBox(readLineTextFile(Application.StartupPath & "\data\lang\" & readLineTextFile(Application.StartupPath & "\data\SO2017.cfg", 1) & ".txt", 33), "Link2", thisSerie.userLink2)
             If link = "" And thisSerie.userLink2 = "" Then
@@ -318,8 +315,7 @@ Public Class formMain
     End Sub
     Private Sub bt_link1_Click(sender As Object, e As EventArgs) Handles bt_link1.Click
         If selectedSerieId <> "" Then
-            Dim thisSerie As New Serie
-            thisSerie = getSerie(selectedSerieId)
+            Dim thisSerie As Serie = getSerie(selectedSerieId)
             If thisSerie.userLink1 <> "" Then
                 Try
                     System.Diagnostics.Process.Start(thisSerie.userLink1)
@@ -333,8 +329,7 @@ Public Class formMain
     End Sub
     Private Sub bt_link2_Click(sender As Object, e As EventArgs) Handles bt_link2.Click
         If selectedSerieId <> "" Then
-            Dim thisSerie As New Serie
-            thisSerie = getSerie(selectedSerieId)
+            Dim thisSerie As Serie = getSerie(selectedSerieId)
             If thisSerie.userLink2 <> "" Then
                 Try
                     System.Diagnostics.Process.Start(thisSerie.userLink2)
@@ -348,8 +343,7 @@ Public Class formMain
     End Sub
     Private Sub bt_editSeriePath_Click(sender As Object, e As EventArgs) Handles bt_editSeriePath.Click
         If selectedSerieId <> "" Then
-            Dim thisSerie As New Serie
-            thisSerie = getSerie(selectedSerieId)
+            Dim thisSerie As Serie = getSerie(selectedSerieId)
             Dim folder = New FolderBrowserDialog
             If folder.ShowDialog = DialogResult.OK Then
                 thisSerie.seriesPath = folder.SelectedPath
@@ -360,8 +354,7 @@ Public Class formMain
     End Sub
     Private Sub bt_openSeriePath_Click(sender As Object, e As EventArgs) Handles bt_openSeriePath.Click
         If selectedSerieId <> "" Then
-            Dim thisSerie As New Serie
-            thisSerie = getSerie(selectedSerieId)
+            Dim thisSerie As Serie = getSerie(selectedSerieId)
             If thisSerie.seriesPath <> "" Then
                 Try
                     System.Diagnostics.Process.Start(thisSerie.seriesPath)
@@ -373,8 +366,7 @@ Public Class formMain
     End Sub
     Private Sub bt_serieImdb_Click(sender As Object, e As EventArgs) Handles bt_serieImdb.Click
         If selectedSerieId <> "" Then
-            Dim thisSerie As New Serie
-            thisSerie = getSerie(selectedSerieId)
+            Dim thisSerie As Serie = getSerie(selectedSerieId)
             If thisSerie.imdbId <> "" Then
                 Try
                     System.Diagnostics.Process.Start("http://imdb.com/title/" & thisSerie.imdbId)
@@ -522,8 +514,7 @@ Public Class formMain
     ''' </summary>
     Private Sub cb_serieArchived_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_serieArchived.CheckedChanged
         If selectedSerieId <> "" Then
-            Dim thisSerie As New Serie
-            thisSerie = getSerie(selectedSerieId)
+            Dim thisSerie As Serie = getSerie(selectedSerieId)
 
             If sender.checked = True Then
                 thisSerie.arquived = "true"
@@ -537,8 +528,7 @@ Public Class formMain
     Private Sub ckb_followRss_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_followRss.CheckedChanged
         'serie config
         If selectedSerieId <> "" Then
-            Dim thisConfig As New serieConfig
-            thisConfig = getSerieConfig(selectedSerieId)
+            Dim thisConfig As serieConfig = getSerieConfig(selectedSerieId)
 
             If sender.checked = True Then
                 writeLineTextFile(thisConfig.serieConfigFile, 1, "true")
@@ -553,8 +543,7 @@ Public Class formMain
     Private Sub ckb_showRssNotification_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_showRssNotification.CheckedChanged
         'serie config
         If selectedSerieId <> "" Then
-            Dim thisConfig As New serieConfig
-            thisConfig = getSerieConfig(selectedSerieId)
+            Dim thisConfig As serieConfig = getSerieConfig(selectedSerieId)
 
             If sender.checked = True Then
                 writeLineTextFile(thisConfig.serieConfigFile, 2, "true")
@@ -566,8 +555,7 @@ Public Class formMain
     Private Sub ckb_attributesRss_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_attributesRss.CheckedChanged
         'serie config
         If selectedSerieId <> "" Then
-            Dim thisConfig As New serieConfig
-            thisConfig = getSerieConfig(selectedSerieId)
+            Dim thisConfig As serieConfig = getSerieConfig(selectedSerieId)
 
             If sender.checked = True Then
                 writeLineTextFile(thisConfig.serieConfigFile, 7, "true")
@@ -585,8 +573,7 @@ Public Class formMain
     Private Sub lbl_SaveSerieRSS_Click(sender As Object, e As EventArgs) Handles lbl_SaveSerieRSS.Click
         'serie config
         If selectedSerieId <> "" Then
-            Dim thisConfig As New serieConfig
-            thisConfig = getSerieConfig(selectedSerieId)
+            Dim thisConfig As serieConfig = getSerieConfig(selectedSerieId)
 
             If Not IsNothing(tb_elementToMatch.Text) Then
                 writeLineTextFile(thisConfig.serieConfigFile, 3, tb_elementToMatch.Text)
@@ -669,8 +656,7 @@ Public Class formMain
 
             If sender.name = "rtb_episodeComments" And selectedSerieId <> "" And selectedEpisode <> "" And selectedSeason <> "" Then
                 Dim thisSerie As Serie = getSerie(selectedSerieId)
-                Dim tmpEpisode As New Episode
-                tmpEpisode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
+                Dim tmpEpisode As Episode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
 
                 ' The episode is found by id inside the series' own list, because writeSerieToXml
                 ' writes the whole series, not a single episode.
@@ -688,8 +674,7 @@ Public Class formMain
     End Sub
     Private Sub bt_episodeImdb_Click(sender As Object, e As EventArgs) Handles bt_episodeImdb.Click
         If selectedSerieId <> "" And selectedEpisode <> "" And selectedSeason <> "" Then
-            Dim tmpEpisode As New Episode
-            tmpEpisode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
+            Dim tmpEpisode As Episode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
             If Not IsNothing(tmpEpisode) Then
                 If tmpEpisode.imdbId <> "" Then
                     Try
@@ -703,8 +688,7 @@ Public Class formMain
     End Sub
     Private Sub bt_editEpisodePath_Click(sender As Object, e As EventArgs) Handles bt_editEpisodePath.Click
         If selectedSerieId <> "" And selectedEpisode <> "" And selectedSeason <> "" Then
-            Dim tmpEpisode As New Episode
-            tmpEpisode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
+            Dim tmpEpisode As Episode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
 
             Dim folder As New FolderBrowserDialog
             If folder.ShowDialog = DialogResult.OK Then
@@ -726,8 +710,7 @@ Public Class formMain
     Private Sub bt_openEpisodePath_Click(sender As Object, e As EventArgs) Handles bt_openEpisodePath.Click
         If selectedSerieId <> "" And selectedEpisode <> "" And selectedSeason <> "" Then
 
-            Dim tmpEpisode As New Episode
-            tmpEpisode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
+            Dim tmpEpisode As Episode = getEpisode(selectedSerieId, selectedSeason, selectedEpisode)
 
             If tmpEpisode.filePath <> "" Then
                 Try
