@@ -281,13 +281,13 @@ Public Class formOptions
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this serves the hover of the two footer labels.
+    ''' Serves the hover of the two footer labels.
     ''' </summary>
-    Private Sub tb_rssUrl_MouseHover(sender As Object, e As EventArgs) Handles lbl_telroLorSoftware.MouseHover, lbl_aboutSO.MouseHover
+    Private Sub lbl_telroLorSoftware_MouseHover(sender As Object, e As EventArgs) Handles lbl_telroLorSoftware.MouseHover, lbl_aboutSO.MouseHover
         lb_MouseHover(sender, e)
     End Sub
 
-    Private Sub tb_rssUrl_MouseLeave(sender As Object, e As EventArgs) Handles lbl_telroLorSoftware.MouseLeave, lbl_aboutSO.MouseLeave
+    Private Sub lbl_telroLorSoftware_MouseLeave(sender As Object, e As EventArgs) Handles lbl_telroLorSoftware.MouseLeave, lbl_aboutSO.MouseLeave
         lb_MouseLeave(sender, e)
     End Sub
     Private Sub cb_rssActive_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_rssActive.CheckedChanged

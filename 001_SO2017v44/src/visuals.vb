@@ -606,7 +606,7 @@ Module visuals
         Next
     End Sub
     'Work Progress
-    Private Sub bWorker_bWorker_drawSeriesListProgressChanged(ByVal sender As Object,
+    Private Sub bWorker_drawSeriesListProgressChanged(ByVal sender As Object,
                                              ByVal e As ComponentModel.ProgressChangedEventArgs) _
                                              Handles bWorker_drawSeriesList.ProgressChanged
 
@@ -618,7 +618,7 @@ Module visuals
 
     End Sub
     'Work completed
-    Private Sub bWorker_bWorker_drawSeriesListWorkCompleted(ByVal sender As Object,
+    Private Sub bWorker_drawSeriesListWorkCompleted(ByVal sender As Object,
                                                ByVal e As ComponentModel.RunWorkerCompletedEventArgs) _
                                                Handles bWorker_drawSeriesList.RunWorkerCompleted
         ' The worker only builds panels. They are put on the form here, after the previous list is
@@ -818,7 +818,7 @@ Module visuals
         End If
     End Sub
     'Work Progress
-    Private Sub bWorker_bWorker_drawEpisodesListProgressChanged(ByVal sender As Object,
+    Private Sub bWorker_drawEpisodesListProgressChanged(ByVal sender As Object,
                                           ByVal e As ComponentModel.ProgressChangedEventArgs) _
                                           Handles bWorker_drawEpisodesList.ProgressChanged
 
@@ -828,7 +828,7 @@ Module visuals
 
     End Sub
     'Work completed
-    Private Sub bWorker_bWorker_drawEpisodesListWorkCompleted(ByVal sender As Object,
+    Private Sub bWorker_drawEpisodesListWorkCompleted(ByVal sender As Object,
                                             ByVal e As ComponentModel.RunWorkerCompletedEventArgs) _
                                             Handles bWorker_drawEpisodesList.RunWorkerCompleted
 

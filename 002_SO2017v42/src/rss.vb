@@ -25,15 +25,15 @@ Module rss
         Return valido
     End Function
     Friend Sub checkRSSFeed()
-        Dim playSoundNoti As Boolean = False
-        Dim listOfkeywords As New List(Of serieConfig)
+        Dim notifyRss As Boolean = False
+        Dim seriesWithKeys As New List(Of serieConfig)
         For Each seriesItem As Serie In seriesList
             Dim config As serieConfig = getSerieConfig(seriesItem.id)
             If config.followRss = True Then
-                listOfkeywords.Add(config)
+                seriesWithKeys.Add(config)
             End If
         Next
-        If Not IsNothing(listOfkeywords) Then
+        If Not IsNothing(seriesWithKeys) Then
             Try
 
                 If IO.File.Exists(Application.StartupPath & "\data\tempRSS.xml") Then
@@ -49,23 +49,23 @@ Module rss
                 rssNodes = rssXml.SelectNodes(readLineTextFile(fileConfig, 29))
 
                 For Each rssNode As XmlNode In rssNodes
-                    For Each keyword In listOfkeywords
-                        Dim getElementNode As XmlNode = rssNode.SelectSingleNode(keyword.elementToMatch)
-                        If Not IsNothing(getElementNode) And keyword.RssKeywords <> "" Then
-                            If verifyIdentifier(getElementNode.InnerText.ToLower.Replace(" ", ""), keyword.RssKeywords.Replace(" ", ""), keyword.RssNotKeywords.Replace(" ", "")) Then
-                                Dim playSoundNotiBefore As Boolean = playSoundNoti
-                                If keyword.showRssNotification = True Then
-                                    playSoundNoti = True
+                    For Each rssConfig In seriesWithKeys
+                        Dim getElementNode As XmlNode = rssNode.SelectSingleNode(rssConfig.elementToMatch)
+                        If Not IsNothing(getElementNode) And rssConfig.RssKeywords <> "" Then
+                            If verifyIdentifier(getElementNode.InnerText.ToLower.Replace(" ", ""), rssConfig.RssKeywords.Replace(" ", ""), rssConfig.RssNotKeywords.Replace(" ", "")) Then
+                                Dim notifyRssBefore As Boolean = notifyRss
+                                If rssConfig.showRssNotification = True Then
+                                    notifyRss = True
                                 End If
                                 Dim rssItemElement As New rssItem
-                                rssItemElement.elementToMatchId = keyword.elementToMatch
+                                rssItemElement.elementToMatchId = rssConfig.elementToMatch
                                 rssItemElement.elementToMatchValue = getElementNode.InnerText
-                                For Each elementConfig In keyword.elementsAndCommands
+                                For Each elementConfig In rssConfig.elementsAndCommands
                                     Dim subElement As New elementsAndCommands
                                     Dim xmlElement As XmlNode
-                                    If elementConfig.elementId.Contains(":") And keyword.RssNameSpace <> "" And keyword.RssNameSpaceLink <> "" Then
+                                    If elementConfig.elementId.Contains(":") And rssConfig.RssNameSpace <> "" And rssConfig.RssNameSpaceLink <> "" Then
                                         Dim namespaceRSS As New XmlNamespaceManager(rssXml.NameTable)
-                                        namespaceRSS.AddNamespace(keyword.RssNameSpace, keyword.RssNameSpaceLink)
+                                        namespaceRSS.AddNamespace(rssConfig.RssNameSpace, rssConfig.RssNameSpaceLink)
                                         xmlElement = rssNode.SelectSingleNode(elementConfig.elementId, namespaceRSS)
                                     Else
                                         xmlElement = rssNode.SelectSingleNode(elementConfig.elementId)
@@ -97,24 +97,24 @@ Module rss
 
                                     End If
                                 Next
-                                If keyword.elementWithAttribute = True Then
+                                If rssConfig.elementWithAttribute = True Then
                                     Dim getAttributeNode As XmlAttributeCollection
                                     Try
-                                        getAttributeNode = rssNode.SelectSingleNode(keyword.elementWithAttributeToMatch).Attributes
+                                        getAttributeNode = rssNode.SelectSingleNode(rssConfig.elementWithAttributeToMatch).Attributes
                                     Catch ex As Exception
                                         getAttributeNode = Nothing
                                     End Try
 
                                     If Not IsNothing(getAttributeNode) Then
-                                        For Each attributeTag In keyword.attributesAndCommands
+                                        For Each attributeTag In rssConfig.attributesAndCommands
                                             For Each elementAttri As XmlAttribute In getAttributeNode
                                                 Dim attributeRss As New attributesAndCommands
                                                 If elementAttri.Name = attributeTag.attributeId Then
                                                     attributeRss.attributeId = elementAttri.Name
                                                     attributeRss.attributeValue = elementAttri.Value
                                                     rssItemElement.subAttributes.Add(attributeRss)
-                                                    If keyword.showRssNotification = True Then
-                                                        playSoundNoti = True
+                                                    If rssConfig.showRssNotification = True Then
+                                                        notifyRss = True
                                                     End If
                                                     If Not IsNothing(attributeTag.commandDownload) And attributeTag.commandDownload <> "" Then
                                                         Try
@@ -147,11 +147,11 @@ Module rss
                                 For Each item As rssItem In rssItemsList
                                     If item.elementToMatchValue = rssItemElement.elementToMatchValue Then
                                         alreadyExist = True
-                                        playSoundNoti = playSoundNotiBefore
+                                        notifyRss = notifyRssBefore
                                     End If
                                 Next
                                 If alreadyExist = False Then
-                                    If keyword.showRssNotification = True Then
+                                    If rssConfig.showRssNotification = True Then
                                         formMain.tab_main.SelectTab(2)
                                         formSeriesUpdated.lb_seriesUpdated.Items.Add(rssItemElement.elementToMatchValue & " " & fileCommand.readLineTextFile(langPath, 63))
                                     End If
@@ -178,15 +178,15 @@ Module rss
             End If
             formMain.rtb_rss.Text &= "===================================" & vbNewLine
         Next
-        If playSoundNoti = True Then
+        If notifyRss = True Then
             formSeriesUpdated.Show()
         End If
     End Sub
     Friend Sub checkRSSFeedNews()
         rssNewsItemsList.Clear()
-        Dim playSoundNoti As Boolean = False
-        Dim listKeywordForRss As rssNewsConfig = fileCommand.getRssNewsConfig
-        If Not IsNothing(listKeywordForRss) Then
+        Dim notifyRss As Boolean = False
+        Dim rssNews As rssNewsConfig = fileCommand.getRssNewsConfig
+        If Not IsNothing(rssNews) Then
             Try
 
                 If IO.File.Exists(Application.StartupPath & "\data\tempNewsRSS.xml") Then
@@ -202,12 +202,12 @@ Module rss
                 rssNodes = rssXml.SelectNodes(readLineTextFile(fileConfig, 35))
                 For Each rssNode As XmlNode In rssNodes
                     Dim rssItemElement As New rssItem
-                    For Each elementConfig In listKeywordForRss.elementsAndCommands
+                    For Each elementConfig In rssNews.elementsAndCommands
                         Dim subElement As New elementsAndCommands
                         Dim xmlElement As XmlNode
-                        If elementConfig.elementId.Contains(":") And listKeywordForRss.RssNameSpace <> "" And listKeywordForRss.RssNameSpaceLink <> "" Then
+                        If elementConfig.elementId.Contains(":") And rssNews.RssNameSpace <> "" And rssNews.RssNameSpaceLink <> "" Then
                             Dim namespaceRSS As New XmlNamespaceManager(rssXml.NameTable)
-                            namespaceRSS.AddNamespace(listKeywordForRss.RssNameSpace, listKeywordForRss.RssNameSpaceLink)
+                            namespaceRSS.AddNamespace(rssNews.RssNameSpace, rssNews.RssNameSpaceLink)
                             xmlElement = rssNode.SelectSingleNode(elementConfig.elementId, namespaceRSS)
                         Else
                             xmlElement = rssNode.SelectSingleNode(elementConfig.elementId)
@@ -216,8 +216,8 @@ Module rss
                             subElement.elementId = elementConfig.elementId
                             subElement.elementValue = xmlElement.InnerText
                             rssItemElement.subElements.Add(subElement)
-                            If listKeywordForRss.showRssNotification = True Then
-                                playSoundNoti = True
+                            If rssNews.showRssNotification = True Then
+                                notifyRss = True
                             End If
                             Dim alreadyExist As Boolean = False
                             For Each item As rssItem In rssNewsItemsList
@@ -235,7 +235,7 @@ Module rss
                 showError("Failed get News Feed: ", ex)
             End Try
         End If
-        If playSoundNoti = True Then
+        If notifyRss = True Then
             rssNewsReader.Show()
         End If
         Dim sb As New Text.StringBuilder

@@ -439,21 +439,21 @@ Public Class formMain
             Dim thisSerie As Serie = getSerie(selectedSerieId)
             If Not IsNothing(thisSerie.actors) Then
                 If thisSerie.actors.Count <> 0 Then
-                    Dim tmnNumber As Byte = 0
+                    Dim tmpNumber As Byte = 0
                     For i As Byte = 0 To thisSerie.actors.Count - 1
                         If lbl_actorName.Text.ToLower.Contains(thisSerie.actors(i).name.ToLower) Then
-                            tmnNumber = i + 1
+                            tmpNumber = i + 1
                         End If
                     Next
-                    If tmnNumber = thisSerie.actors.Count Then tmnNumber = 0
+                    If tmpNumber = thisSerie.actors.Count Then tmpNumber = 0
                     If readLineTextFile(fileConfig, 47).ToLower = "true" Then
                         Try
-                            pb_actor.ImageLocation = My.Settings.bannersUrl & thisSerie.actors(tmnNumber).image
+                            pb_actor.ImageLocation = My.Settings.bannersUrl & thisSerie.actors(tmpNumber).image
                         Catch
                         End Try
                     End If
-                    lbl_actorName.Text = thisSerie.actors(tmnNumber).name & " " & readLineTextFile(langPath, 81) & ":"
-                    lbl_actorRole.Text = thisSerie.actors(tmnNumber).role
+                    lbl_actorName.Text = thisSerie.actors(tmpNumber).name & " " & readLineTextFile(langPath, 81) & ":"
+                    lbl_actorRole.Text = thisSerie.actors(tmpNumber).role
                 End If
             End If
         End If

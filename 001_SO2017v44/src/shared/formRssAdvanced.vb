@@ -21,12 +21,12 @@ Public Class formRssAdvanced
                         ' Drops the last word when the name holds "(", so this only works if the
                         ' bracketed part is that last word.
                         If serie.seriesName.Contains("(") Then keywords.RemoveAt(keywords.Count - 1)
-                        Dim stringBuilder As String = ""
+                        Dim keywordsLine As String = ""
                         For Each _key In keywords
                             ' Skips the empty pieces that doubled spaces leave after the split.
-                            If _key <> "" Then stringBuilder = stringBuilder & _key & ";"
+                            If _key <> "" Then keywordsLine = keywordsLine & _key & ";"
                         Next
-                        fileCommand.writeLineTextFile(configFile.serieConfigFile, 4, stringBuilder)
+                        fileCommand.writeLineTextFile(configFile.serieConfigFile, 4, keywordsLine)
                     Else
                         fileCommand.writeLineTextFile(configFile.serieConfigFile, 4, tb_keywordsRss.Text)
                     End If
