@@ -1,6 +1,6 @@
 ''' <summary>
-''' 4.2 early formMain as the user works it (jobs 1, 5, 6, 7, 8 and 13 of shared/JOBS.md), with the
-''' shared 4.2 visuals (series list, seasons, episodes, colour picker) tested here once.
+''' 4.2 early formMain as the user works it (start, filters, details, seasons and episodes, links,
+''' RSS settings, colour picker), with the shared 4.2 visuals tested here once.
 ''' </summary>
 <TestFixture>
 Public Class MainForm42Tests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The options of each 4.2 program (job 11 of shared/JOBS.md; linked into Tests42later, as 002 and
+''' The options of each 4.2 program (linked into Tests42later, as 002 and
 ''' 003 have their own formOptions), opened from formMain: saved to data\SO2017.cfg and applied to
 ''' formMain's timers, and the empty update time that the RSS save keeps out of the timer and the
 ''' next start must read.

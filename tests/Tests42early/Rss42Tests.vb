@@ -1,5 +1,5 @@
 ''' <summary>
-''' 4.2's RSS (jobs 9 and 10 of shared/JOBS.md) on the stand-in feeds that data\SO2017.cfg names;
+''' 4.2's series RSS and RSS news on the stand-in feeds that data\SO2017.cfg names;
 ''' 002's rss.vb is linked into 003, so it is tested here once.
 ''' </summary>
 <TestFixture>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' 4.2 jobs 2, 3 and 4 (add, remove and update a series from formMain's buttons, the token kept
+''' 4.2's add, remove and update of a series from formMain's buttons (with the token kept
 ''' fresh by tmr_refreshToken), against the series database stand-in; linked into Tests42later, as
 ''' 002 and 003 have their own formMain.
 ''' </summary>

@@ -1,6 +1,6 @@
 ''' <summary>
-''' 4.2 later's own jobs 14 (one instance), 15 (subtitle site), 17 (tray), 18 (pictures cycled from
-''' the series database stand-in) and 19 (its options) of shared/JOBS.md.
+''' What only 4.2 later does: one instance, the subtitle site, the tray, pictures cycled from the
+''' series database stand-in, and its own options.
 ''' </summary>
 <TestFixture>
 Public Class Later42Tests

@@ -1,6 +1,6 @@
 ''' <summary>
-''' 4.2 later formMain as the user works it (jobs 1, 5, 7 and 8 of shared/JOBS.md); the shared 4.2
-''' visuals are tested once, with 4.2 early, and 003's own jobs in Later42Tests and UpdateTimerTests.
+''' 4.2 later formMain as the user works it (start, filters, links, RSS settings); the shared 4.2
+''' visuals are tested once, with 4.2 early, and what only 003 does in Later42Tests and UpdateTimerTests.
 ''' </summary>
 <TestFixture>
 Public Class MainForm42LaterTests

@@ -1,6 +1,6 @@
 ''' <summary>
-''' 4.2 later job 16 (the series update by timer at the hour of config line 44), against the series
-''' database stand-in; jobs 2, 3 and 4 are in the linked SeriesDb42Tests.
+''' 4.2 later's series update by timer at the hour of config line 44, against the series database
+''' stand-in; add, remove and update by button are in the linked SeriesDb42Tests.
 ''' </summary>
 <TestFixture>
 Public Class UpdateTimerTests

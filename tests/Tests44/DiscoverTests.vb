@@ -1,6 +1,6 @@
 ''' <summary>
-''' Jobs 17 (discover: airing today, advanced with genres, year, vote and lock), 18 (trailers) and 2
-''' (add from the discover page), against the movie database stand-in and its data file.
+''' Discover (airing today, advanced with genres, year, vote and lock), trailers and the add from the
+''' discover page, against the movie database stand-in and its data file.
 ''' </summary>
 <TestFixture>
 Public Class DiscoverTests

@@ -1,6 +1,6 @@
 ''' <summary>
-''' frm_main as the program starts it and as the user works its series list: jobs 1 (start), 5 (browse),
-''' 6 (seen, unseen, next), 7 (filters), 9 (links) and 19 (errors and the test window).
+''' frm_main as the program starts it and as the user works its series list: start, browse, seen,
+''' unseen and next, filters, links, and errors with the test window.
 ''' </summary>
 <TestFixture>
 Public Class MainFormTests

@@ -1,6 +1,6 @@
 ''' <summary>
-''' 4.4's RSS (jobs 14, 15 and 16 of shared/JOBS.md) on the stand-in feeds that data\SO2017.cfg and
-''' My.Settings name, and the shared RSS forms (jobs 11 and 12, tested here once for the three programs).
+''' 4.4's series RSS, RSS news and program news on the stand-in feeds that data\SO2017.cfg and
+''' My.Settings name, and the shared RSS forms (tested here once for the three programs).
 ''' </summary>
 <TestFixture>
 Public Class RssTests

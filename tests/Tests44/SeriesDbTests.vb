@@ -1,6 +1,6 @@
 ''' <summary>
-''' 4.4 jobs 2 (add a series), 3 (remove it) and 4 (update database), and what the three programs share
-''' of the series database (apiCommand, form_addSeries, the token that 4.2 job 4 keeps fresh), against
+''' 4.4's add, remove and update of a series, and what the three programs share of the series
+''' database (apiCommand, form_addSeries, the token that 4.2 keeps fresh), against
 ''' the series database stand-in and its data file.
 ''' </summary>
 <TestFixture>

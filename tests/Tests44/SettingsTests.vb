@@ -1,5 +1,5 @@
 ''' <summary>
-''' 4.4's series config (job 8 of shared/JOBS.md), options (job 10) and theme editor (job 13), used in
+''' 4.4's series config, options and theme editor, used in
 ''' their windows as the program opens them.
 ''' </summary>
 <TestFixture>
