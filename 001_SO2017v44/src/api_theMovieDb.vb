@@ -108,7 +108,7 @@ Module api_theMovieDb
         End If
 
         'run background worker
-        If Not bWorker_drawDiscoverSeries.IsBusy() = True Then
+        If Not bWorker_drawDiscoverSeries.IsBusy Then
             ' The screen stays locked until the RunWorkerCompleted handler unlocks it; when the
             ' worker is busy, nothing is locked or started.
             frm_main.lockScreen()

@@ -92,7 +92,6 @@ Public Class formMain
                     Me.flp_rightSide.Hide()
 
                     'Hide the right side section
-                    Me.flp_rightSide.Hide()
                     Me.flp_showHide.Visible = False
 
                     'draw Lateral Menu And Series Section 
@@ -166,7 +165,6 @@ Public Class formMain
         Me.flp_rightSide.Hide()
 
         'Hide the right side section
-        Me.flp_rightSide.Hide()
         Me.flp_showHide.Visible = False
 
         'draw Lateral Menu And Series Section

@@ -110,7 +110,6 @@ Public Class formMain
                     panel_wait.Show()
                     flp_rightSide.Hide()
 
-                    flp_rightSide.Hide()
                     flp_showHide.Visible = False
                     bWorker_drawSeriesList.RunWorkerAsync()
                 Catch ex As Exception
@@ -162,7 +161,6 @@ Public Class formMain
         panel_wait.Show()
         flp_rightSide.Hide()
 
-        flp_rightSide.Hide()
         flp_showHide.Visible = False
         bWorker_drawSeriesList.RunWorkerAsync()
     End Sub
